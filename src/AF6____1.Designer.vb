@@ -1,0 +1,107 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class AF6数字信道1
+    Inherits System.Windows.Forms.Form
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents LBcall As System.Windows.Forms.Label
+    Friend WithEvents UP发射频率 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents CB发射允许条件 As System.Windows.Forms.ComboBox
+    Friend WithEvents CK个呼确认 As System.Windows.Forms.CheckBox
+    Friend WithEvents CB功率级别 As System.Windows.Forms.ComboBox
+    Friend WithEvents CB发射联系人 As System.Windows.Forms.ComboBox
+    Friend WithEvents LB超时禁发时间 As System.Windows.Forms.Label
+    Friend WithEvents LB功率级别 As System.Windows.Forms.Label
+    Friend WithEvents LB发射联系人 As System.Windows.Forms.Label
+    Friend WithEvents LB发射允许条件 As System.Windows.Forms.Label
+    Friend WithEvents LB发射频率 As System.Windows.Forms.Label
+    Friend WithEvents UP信道编号 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents UP接收频率 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents CB接收组列表 As System.Windows.Forms.ComboBox
+    Friend WithEvents LB接收组列表 As System.Windows.Forms.Label
+    Friend WithEvents LB接收频率 As System.Windows.Forms.Label
+    Friend WithEvents CB色码 As System.Windows.Forms.ComboBox
+    Friend WithEvents LB色码 As System.Windows.Forms.Label
+    Friend WithEvents TT信道别名 As System.Windows.Forms.TextBox
+    Friend WithEvents LB信道别名 As System.Windows.Forms.Label
+    Friend WithEvents LB信道编号 As System.Windows.Forms.Label
+    Friend WithEvents DGV1 As System.Windows.Forms.DataGridView
+    Friend WithEvents TextBoxD As System.Windows.Forms.TextBox
+    Friend WithEvents UPDrxfreq As System.Windows.Forms.NumericUpDown
+    Friend WithEvents UPDtxfreq As System.Windows.Forms.NumericUpDown
+    Friend WithEvents LTpower As System.Windows.Forms.ListBox
+    Friend WithEvents LTSlot As System.Windows.Forms.ListBox
+    Friend WithEvents LTTxContact As System.Windows.Forms.ListBox
+    Friend WithEvents LTRxGroup As System.Windows.Forms.ListBox
+    Friend WithEvents LTScan As System.Windows.Forms.ListBox
+    Friend WithEvents LTCC As System.Windows.Forms.ListBox
+    Friend WithEvents LBCHno As System.Windows.Forms.Label
+    Friend WithEvents BNAdd As System.Windows.Forms.Button
+    Friend WithEvents BNdel As System.Windows.Forms.Button
+    Friend WithEvents CB信道编号 As System.Windows.Forms.ComboBox
+    Friend WithEvents CK加密 As System.Windows.Forms.CheckBox
+    Friend WithEvents CB加密密钥 As System.Windows.Forms.ComboBox
+    Friend WithEvents LB基本加密密钥 As System.Windows.Forms.Label
+    Friend WithEvents CK单独工作 As System.Windows.Forms.CheckBox
+    Friend WithEvents CK只接收 As System.Windows.Forms.CheckBox
+    Friend WithEvents CK脱网 As System.Windows.Forms.CheckBox
+    Friend WithEvents CK自动开始扫描 As System.Windows.Forms.CheckBox
+    Friend WithEvents CB扫描列表 As System.Windows.Forms.ComboBox
+    Friend WithEvents LB扫描漫游列表 As System.Windows.Forms.Label
+    Friend WithEvents CB紧急报警系统 As System.Windows.Forms.ComboBox
+    Friend WithEvents LB紧急报警系统 As System.Windows.Forms.Label
+    Friend WithEvents LB呼入接收过程发射时限 As System.Windows.Forms.Label
+    Friend WithEvents CB呼入时发射时限 As System.Windows.Forms.ComboBox
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents LB扫描列表 As System.Windows.Forms.Label
+    Friend WithEvents CK紧急警报回复 As System.Windows.Forms.CheckBox
+    Friend WithEvents CK紧急警报指示 As System.Windows.Forms.CheckBox
+    Friend WithEvents CK紧急呼叫指示 As System.Windows.Forms.CheckBox
+    Friend WithEvents LB再按键时间 As System.Windows.Forms.Label
+    Friend WithEvents UP再按键时间 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents CK随机密钥加密 As System.Windows.Forms.CheckBox
+    Friend WithEvents CK多密钥解密 As System.Windows.Forms.CheckBox
+    Friend WithEvents LB预告警时间 As System.Windows.Forms.Label
+    Friend WithEvents UP预告警时间 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents CK频率同步 As System.Windows.Forms.CheckBox
+    Friend WithEvents LB偏移 As System.Windows.Forms.Label
+    Friend WithEvents BNcopyT As System.Windows.Forms.Button
+    Friend WithEvents BNcopyR As System.Windows.Forms.Button
+    Friend WithEvents UP频率偏差 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents CMSCHD As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents TSMCHDcopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UG加密 As System.Windows.Forms.GroupBox
+    Friend WithEvents GB接收 As System.Windows.Forms.GroupBox
+    Friend WithEvents GB发射 As System.Windows.Forms.GroupBox
+    Friend WithEvents CB时隙 As System.Windows.Forms.ComboBox
+    Friend WithEvents LB时隙 As System.Windows.Forms.Label
+    Friend WithEvents CB短消息格式 As System.Windows.Forms.ComboBox
+    Friend WithEvents LB短消息格式 As System.Windows.Forms.Label
+    Friend WithEvents CK短消息确认 As System.Windows.Forms.CheckBox
+    Friend WithEvents CK直通双时隙 As System.Windows.Forms.CheckBox
+    Friend WithEvents CB定时前导首选项 As System.Windows.Forms.ComboBox
+    Friend WithEvents LB定时前导首选项 As System.Windows.Forms.Label
+    Friend WithEvents UPADDn As System.Windows.Forms.NumericUpDown
+    Friend WithEvents BNaddn As System.Windows.Forms.Button
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
+    Friend WithEvents GBdebug As System.Windows.Forms.GroupBox
+    Friend WithEvents CB超时禁发时间DP4 As System.Windows.Forms.ComboBox
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Column0 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnAlias As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnRxFreq As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnTxFreq As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnPower As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnCC As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnSlot As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnTxContact As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnRxGroup As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnScan As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColumnRxOnly As System.Windows.Forms.DataGridViewTextBoxColumn
+
+End Class
