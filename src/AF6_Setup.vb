@@ -267,9 +267,9 @@ Module AF6_Setup
         End With
     End Sub
     Sub AF6混合数字enable(bl As Boolean)
-        With AF6混合数字
+        With AF6数字信道1
             .LB基本加密密钥.Enabled = BL
-            .CB基本加密密钥.Enabled = BL
+            .CB加密密钥.Enabled = BL
         End With
     End Sub
 End Module

@@ -2,7 +2,7 @@ Imports System.IO.Ports
 Partial Public Class AF6数字信道1
     Inherits System.Windows.Forms.Form
 
-    Private Sub CK单独工作_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CK单独工作_CheckedChanged(sender As Object, e As EventArgs) Handles CK单独工作.CheckedChanged
         ' Forminit is raised while controls are filled in from code, so this guard stops those
         ' changes being written back into CH.
         If Forminit = True Or Me.Visible = False Then Exit Sub
@@ -15,7 +15,7 @@ Partial Public Class AF6数字信道1
         If CK单独工作.Checked Then x = x Or &H8
         CH(n, 59) = x
     End Sub
-    Private Sub CK自动开始扫描_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CK自动开始扫描_CheckedChanged(sender As Object, e As EventArgs) Handles CK自动开始扫描.CheckedChanged
         If Forminit = True Or Me.Visible = False Then Exit Sub
         Dim n As Integer
         n = Zdgv1控件Hide()
@@ -119,7 +119,7 @@ Partial Public Class AF6数字信道1
                 Catch ex As Exception
                     DSTFF(DPwrite, True, "AF6DGV1_add1 数字信道新增1列 DGV1异常", 0)
                 End Try
-                CHDn = CHDn + 1 : CHDI(CHDn) = Fn
+                CHDI(CHDn) = Fn : CHDn = CHDn + 1
             Next
         Catch ex As Exception
         End Try
@@ -173,7 +173,7 @@ Partial Public Class AF6数字信道1
                 Catch ex As Exception
                     DSTFF(DPwrite, True, "AF6DGV1_add1 数字信道新增1列 DGV1异常", 0)
                 End Try
-                CHDn = CHDn + 1 : CHDI(CHDn) = Fn
+                CHDI(CHDn) = Fn : CHDn = CHDn + 1
             Next
         Catch ex As Exception
         End Try
@@ -338,7 +338,7 @@ Partial Public Class AF6数字信道1
     End Sub
 
     '紧急呼叫指示 B2 BIT2
-    Private Sub CK紧急呼叫指示_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CK紧急呼叫指示_CheckedChanged(sender As Object, e As EventArgs) Handles CK紧急呼叫指示.CheckedChanged
         If Forminit = True Or Me.Visible = False Then Exit Sub
         Dim n As Integer
         n = Zdgv1控件Hide()
@@ -349,7 +349,7 @@ Partial Public Class AF6数字信道1
         CH(n, 57) = A0
     End Sub
 
-    Private Sub CK紧急警报指示_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CK紧急警报指示_CheckedChanged(sender As Object, e As EventArgs) Handles CK紧急警报指示.CheckedChanged
         If Forminit = True Or Me.Visible = False Then Exit Sub
         Dim n As Integer
         n = Zdgv1控件Hide()
@@ -364,7 +364,7 @@ Partial Public Class AF6数字信道1
         Forminit = True : CH(n, 57) = (CH(n, 57) And &HFD) : CK紧急警报回复.Checked = False : Forminit = False
     End Sub
 
-    Private Sub CK紧急警报回复_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CK紧急警报回复_CheckedChanged(sender As Object, e As EventArgs) Handles CK紧急警报回复.CheckedChanged
         If Forminit = True Or Me.Visible = False Then Exit Sub
         Dim n As Integer
         n = Zdgv1控件Hide()
@@ -382,7 +382,7 @@ Partial Public Class AF6数字信道1
         DGV1控件Hide(False)
     End Sub
 
-    Private Sub CB扫描列表_GotFocus(sender As Object, e As EventArgs)
+    Private Sub CB扫描列表_GotFocus(sender As Object, e As EventArgs) Handles CB扫描列表.GotFocus
         DGV1控件Hide(False)
     End Sub
 
@@ -390,11 +390,11 @@ Partial Public Class AF6数字信道1
         DGV1控件Hide(False)
     End Sub
 
-    Private Sub CB扫描列表_MouseHover(sender As Object, e As EventArgs)
+    Private Sub CB扫描列表_MouseHover(sender As Object, e As EventArgs) Handles CB扫描列表.MouseHover
         If FreqPP > 0 Then DGV1控件Hide(False)
     End Sub
 
-    Private Sub CB扫描列表_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub CB扫描列表_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CB扫描列表.SelectedIndexChanged
         If Forminit = True Or Me.Visible = False Then Exit Sub
         Dim n As Integer : n = CB扫描列表.SelectedIndex
         If n = -1 Then Exit Sub
@@ -407,7 +407,7 @@ Partial Public Class AF6数字信道1
         Forminit = False
     End Sub
 
-    Private Sub CB紧急报警系统_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub CB紧急报警系统_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CB紧急报警系统.SelectedIndexChanged
         If Forminit = True Or Me.Visible = False Then Exit Sub
         Dim n As Integer : n = CB紧急报警系统.SelectedIndex
         If n = -1 Then Exit Sub
@@ -467,7 +467,7 @@ Partial Public Class AF6数字信道1
         End If
     End Sub
 
-    Private Sub CK随机密钥加密_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CK随机密钥加密_CheckedChanged(sender As Object, e As EventArgs) Handles CK随机密钥加密.CheckedChanged
         If Forminit = True Or Me.Visible = False Then Exit Sub
         Dim n As Integer
         n = Zdgv1控件Hide()
@@ -479,7 +479,7 @@ Partial Public Class AF6数字信道1
         CH(n, 60) = x
     End Sub
 
-    Private Sub CK多密钥解密_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CK多密钥解密_CheckedChanged(sender As Object, e As EventArgs) Handles CK多密钥解密.CheckedChanged
         If Forminit = True Or Me.Visible = False Then Exit Sub
         Dim n As Integer
         n = Zdgv1控件Hide()
@@ -490,7 +490,7 @@ Partial Public Class AF6数字信道1
     End Sub
 
 
-    Private Sub UP预告警时间_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub UP预告警时间_ValueChanged(sender As Object, e As EventArgs) Handles UP预告警时间.ValueChanged
         If Forminit = True Or Me.Visible = False Then Exit Sub
         Dim n As Integer
         ' The slot is taken straight from the current row, without calling Zdgv1控件Hide.
@@ -500,7 +500,7 @@ Partial Public Class AF6数字信道1
         CH(n, 45) = Convert.ToByte(UP预告警时间.Value)
     End Sub
 
-    Private Sub UP再按键时间_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub UP再按键时间_ValueChanged(sender As Object, e As EventArgs) Handles UP再按键时间.ValueChanged
         If Forminit = True Or Me.Visible = False Then Exit Sub
         Dim n As Integer
         n = CHDI(DGV1RI)
@@ -512,7 +512,7 @@ Partial Public Class AF6数字信道1
         w = Panel1.Height
     End Sub
 
-    Private Sub CK频率同步_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CK频率同步_CheckedChanged(sender As Object, e As EventArgs) Handles CK频率同步.CheckedChanged
         If Forminit = True Or Me.Visible = False Then Exit Sub
         Dim n As Integer
         n = Zdgv1控件Hide()
@@ -542,7 +542,7 @@ Partial Public Class AF6数字信道1
         End If
     End Sub
 
-    Private Sub BNcopyR_Click(sender As Object, e As EventArgs)
+    Private Sub BNcopyR_Click(sender As Object, e As EventArgs) Handles BNcopyR.Click
         Dim f As Double
         f = Convert.ToDouble(UP接收频率.Value)
         Forminit = True
@@ -565,7 +565,7 @@ Partial Public Class AF6数字信道1
         Working = False
     End Sub
 
-    Private Sub BNcopyT_Click(sender As Object, e As EventArgs)
+    Private Sub BNcopyT_Click(sender As Object, e As EventArgs) Handles BNcopyT.Click
         Forminit = True
         Try
             Dim f As Double
@@ -591,7 +591,7 @@ Partial Public Class AF6数字信道1
 
     End Sub
 
-    Private Sub UP频率偏差_GotFocus(sender As Object, e As EventArgs)
+    Private Sub UP频率偏差_GotFocus(sender As Object, e As EventArgs) Handles UP频率偏差.GotFocus
         If FreqPP > 0 Then DGV1控件Hide(False)
     End Sub
 
@@ -611,11 +611,11 @@ Partial Public Class AF6数字信道1
         If FreqPP > 0 Then DGV1控件Hide(False)
     End Sub
 
-    Private Sub CK紧急呼叫指示_MouseHover(sender As Object, e As EventArgs)
+    Private Sub CK紧急呼叫指示_MouseHover(sender As Object, e As EventArgs) Handles CK紧急呼叫指示.MouseHover
         If FreqPP > 0 Then DGV1控件Hide(False)
     End Sub
 
-    Private Sub CK频率同步_MouseHover(sender As Object, e As EventArgs)
+    Private Sub CK频率同步_MouseHover(sender As Object, e As EventArgs) Handles CK频率同步.MouseHover
         If FreqPP > 0 Then DGV1控件Hide(False)
     End Sub
 
@@ -639,7 +639,7 @@ Partial Public Class AF6数字信道1
         If FreqPP > 0 Then DGV1控件Hide(False)
     End Sub
 
-    Private Sub CB紧急报警系统_MouseHover(sender As Object, e As EventArgs)
+    Private Sub CB紧急报警系统_MouseHover(sender As Object, e As EventArgs) Handles CB紧急报警系统.MouseHover
         If FreqPP > 0 Then DGV1控件Hide(False)
     End Sub
 
@@ -648,15 +648,15 @@ Partial Public Class AF6数字信道1
         If FreqPP > 0 Then DGV1控件Hide(False)
     End Sub
 
-    Private Sub UP预告警时间_MouseHover(sender As Object, e As EventArgs)
+    Private Sub UP预告警时间_MouseHover(sender As Object, e As EventArgs) Handles UP预告警时间.MouseHover
         If FreqPP > 0 Then DGV1控件Hide(False)
     End Sub
 
-    Private Sub UP再按键时间_MouseHover(sender As Object, e As EventArgs)
+    Private Sub UP再按键时间_MouseHover(sender As Object, e As EventArgs) Handles UP再按键时间.MouseHover
         If FreqPP > 0 Then DGV1控件Hide(False)
     End Sub
 
-    Private Sub CB呼入时发射时限_MouseHover(sender As Object, e As EventArgs)
+    Private Sub CB呼入时发射时限_MouseHover(sender As Object, e As EventArgs) Handles CB呼入时发射时限.MouseHover
         If FreqPP > 0 Then DGV1控件Hide(False)
     End Sub
 
@@ -664,11 +664,11 @@ Partial Public Class AF6数字信道1
         If FreqPP > 0 Then DGV1控件Hide(False)
     End Sub
 
-    Private Sub UP预告警时间_GotFocus(sender As Object, e As EventArgs)
+    Private Sub UP预告警时间_GotFocus(sender As Object, e As EventArgs) Handles UP预告警时间.GotFocus
         If FreqPP > 0 Then DGV1控件Hide(False)
     End Sub
 
-    Private Sub UP再按键时间_GotFocus(sender As Object, e As EventArgs)
+    Private Sub UP再按键时间_GotFocus(sender As Object, e As EventArgs) Handles UP再按键时间.GotFocus
         If FreqPP > 0 Then DGV1控件Hide(False)
     End Sub
 
@@ -676,7 +676,7 @@ Partial Public Class AF6数字信道1
         If FreqPP > 0 Then DGV1控件Hide(False)
     End Sub
 
-    Private Sub CB时隙_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub CB时隙_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CB时隙.SelectedIndexChanged
         If Forminit = True Or Me.Visible = False Then Exit Sub
         Dim n As Integer
         n = CHDI(DGV1RI)
@@ -687,7 +687,7 @@ Partial Public Class AF6数字信道1
 
     End Sub
 
-    Private Sub CB短消息格式_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub CB短消息格式_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CB短消息格式.SelectedIndexChanged
         If Forminit = True Or Me.Visible = False Then Exit Sub
         Dim ch0 As Integer : ch0 = CHDI(DGV1RI)
         ' The format index is ORed into bits 0-1, so only indexes 0-3 fit.
@@ -695,7 +695,7 @@ Partial Public Class AF6数字信道1
         CH(ch0, 34) = b0 Or CB短消息格式.SelectedIndex
     End Sub
 
-    Private Sub CK短消息确认_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CK短消息确认_CheckedChanged(sender As Object, e As EventArgs) Handles CK短消息确认.CheckedChanged
         If Forminit = True Or Me.Visible = False Then Exit Sub
         Dim ch0 As Integer : ch0 = CHDI(DGV1RI)
         Dim b0 As Byte : b0 = CH(ch0, 34) And &H7F

@@ -2,7 +2,7 @@ Option Explicit On
 Partial Public Class AF6数字信道1
     Inherits System.Windows.Forms.Form
 
-    Private Sub CK直通双时隙_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CK直通双时隙_CheckedChanged(sender As Object, e As EventArgs) Handles CK直通双时隙.CheckedChanged
         If FORMINIT Or Visible = False Then Exit Sub
         Dim int1 = CHDI(DGV1RI)
         ' Clear only bit 3 of byte 62 and keep the other bits, then set it again only when the box
@@ -15,7 +15,7 @@ Partial Public Class AF6数字信道1
         CH(int1, 62) = b1
     End Sub
 
-    Private Sub CB定时前导首选项_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub CB定时前导首选项_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CB定时前导首选项.SelectedIndexChanged
         If FORMINIT Or Visible = False Then Exit Sub
         Dim int1 = CHDI(DGV1RI)
         ' The preamble choice lives in the low two bits of byte 54; the index is added after those
@@ -31,7 +31,7 @@ Partial Public Class AF6数字信道1
         End Try
     End Sub
 
-    Private Sub BNaddn_Click(sender As Object, e As EventArgs)
+    Private Sub BNaddn_Click(sender As Object, e As EventArgs) Handles BNaddn.Click
         If Working Then Exit Sub
         Dim addn = Convert.ToInt32(UPADDn.Value)
         ' Free room is 256 minus CHAn and CHDn; for example, 100 and 50 leave 106, so asking for
@@ -51,11 +51,11 @@ Partial Public Class AF6数字信道1
         Working = False
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Call DCHD数字信道.DCHListbox1刷新()
     End Sub
 
-    Private Sub CB超时禁发时间DP4_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub CB超时禁发时间DP4_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CB超时禁发时间DP4.SelectedIndexChanged
         If FORMINIT Or Visible = False Then Exit Sub
         Dim int1 = Zdgv1控件Hide()
         Dim ByIND = CB超时禁发时间DP4.SelectedIndex

@@ -4,7 +4,7 @@ Partial Public Class AF6数字信道1
     ''' <summary>
     ''' Any exception ends loading silently, and the remaining steps are skipped.
     ''' </summary>
-    Private Sub AF6数字信道1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AF6数字信道1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             ' The add-n controls are shown only in debug mode.
             UPADDn.Visible = TVDebug
@@ -55,7 +55,7 @@ Partial Public Class AF6数字信道1
     ''' Example: 1000 gives 580. The grid is hidden while it is resized and shown after Refresh, so
     ''' it repaints once at the new size.
     ''' </summary>
-    Private Sub AF6数字信道1_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub AF6数字信道1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Dim H As Integer = Me.Height
         Dim cr As Integer = H - 66
         Dim T As Integer = CHDn * 23 + 28
@@ -754,7 +754,7 @@ Partial Public Class AF6数字信道1
     ''' <summary>
     ''' Only bit 1 (value 2) of byte 59 belongs to this box. The other bits are kept.
     ''' </summary>
-    Private Sub CK脱网_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CK脱网_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CK脱网.CheckedChanged
         If Forminit Or Not Me.Visible Then Exit Sub
         Dim Z As Integer = Zdgv1控件Hide()
         Dim Data1 As Byte = CH(Z, 59) And 253 ''脱网发射运行
@@ -769,7 +769,7 @@ Partial Public Class AF6数字信道1
     ''' 190 clears bit 6 (value 64) and also bit 0, so bit 0 ends up zero whether or not the box is
     ''' ticked. Example: 65 becomes 0 when unticked and 64 when ticked.
     ''' </summary>
-    Private Sub CK只接收_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CK只接收_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CK只接收.CheckedChanged
         If Forminit Or Not Me.Visible Then Exit Sub
         Dim Z As Integer = Zdgv1控件Hide()
         Dim Data1 As Byte = CH(Z, 33) And 190

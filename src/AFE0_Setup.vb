@@ -94,7 +94,7 @@ Sub BNadddel_set(Bnadd As System.Windows.Forms.Button,Bndel As System.Windows.Fo
     End If
 End Sub
 Sub AFE0bnset()
-    With AF5
+    With AFE0区域
         If E0num > 1 Then
             .BNDel.Enabled = True
         Else

@@ -465,13 +465,13 @@ nn:
                 Try
                     ' The list builders run in a fixed chain, and the first one that fails ends
                     ' the conversion.
-                    Runcode = ROLDtoE0(RR07, 16 + JJ, 30, 1)
+                    Runcode = DtoE0(RR07, 16 + JJ, 30, 1)
                 Catch
                     Runcode = False
                 End Try
                 If Not Runcode Then Return Runcode
                 Try
-                    Runcode = RoldtoE1(RR06, 16 + JJ, 54, 1)
+                    Runcode = DtoE1(RR06, 16 + JJ, 54, 1)
                 Catch
                     Runcode = False
                 End Try
@@ -517,7 +517,7 @@ nn:
                     FFtoWW(RR01, WW01, 16 + JJ, 270)
                 End If
 
-                DtoE0(RR07, 16 + JJ, 32, 2)
+                Runcode = DtoE0(RR07, 16 + JJ, 32, 2)
                 If Not Runcode Then Return Runcode
                 Runcode = DtoE1(RR06, 16 + JJ, 54, 2)
                 If Not Runcode Then Return Runcode

@@ -91,7 +91,7 @@ Done:
                 ' Without CKmodel any reply passes; type 4 matches MCUname, others Modelname
                 ' first, then MCUname, as a substring of the upper-cased reply name.
                 If CKmodel Then
-                    Select Case ModelTtype
+                    Select Case ModelType
                         Case 4
                             If InStr(ModelnameR.ToUpper, MCUname.ToUpper) Then okk = 1 Else okk = 0
                         Case Else

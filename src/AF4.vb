@@ -1,0 +1,3 @@
+Public Class AF4
+
+End Class
