@@ -355,7 +355,7 @@ nn:
         For i = 0 To STL - 1
             P = i * 2 + 1 : s2 = Mid(s0, P, 2)
             Try
-                n = Val("&H" & s2)
+                n = CByte("&H" & s2)
             Catch ex As Exception
                 z0 = "参数不是16进制" & s2
                 DSTFF(TVDebug, False, "数据格式错误 " & s, 0)
@@ -392,7 +392,7 @@ nn:
         For i = 0 To STL - 1
             P = i * 2 + 1 : s2 = Mid(s0, P, 2)
             Try
-                n = Val("&H" & s2)
+                n = CByte("&H" & s2)
             Catch ex As Exception
                 z0 = "参数不是16进制" & s2
                 DSTFF(TVDebug, False, "数据格式错误 " & s, 0)
