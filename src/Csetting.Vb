@@ -267,7 +267,7 @@ Module Csetting
         N = 0
         SetLang(N) = "[Run]"
         N = N + 1
-        SetLang(N) = "Model= " & Modelname
+        SetLang(N) = "ModelDF= " & Modelname
         If Langss <> "" Then
             N = N + 1
             SetLang(N) = "Language = " & Langss

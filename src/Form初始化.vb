@@ -32,8 +32,8 @@ Module Form初始化
             AF6数字信道1.BNadddel更新()
         End If
         DGV2RI = 0
-        AF6DGV2_INIT()
         AScan_listINIT(False)
+        AF6DGV2_INIT()
         If CHAn > 0 Then AF6CHAsetup(0)
         Forminit = False
         Runcode = True
