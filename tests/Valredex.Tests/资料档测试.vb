@@ -83,4 +83,19 @@ Public Class 资料档测试
         Assert.Equal(LangStr(500), Assert.Single(消息))
         Assert.True(Forms.AF.Visible)
     End Sub
+    <Fact>
+    Public Sub 数字功能关闭_关数字分页并修剪区域()
+        启动()
+        TCopen(Forms.AF6数字信道1, 17)
+        TCopen(Forms.AF2A, 12)
+        Dim PH As String = 新档("analog.dat")
+        改字节(PH, "02", 92, 1)
+        Assert.True(打开(PH))
+        Assert.False(Forms.AF2A.CK数字功能.Checked)
+        Assert.True(Forms.AF.TreeView2.Visible)
+        Assert.False(TCcheckBL(LangStr(17)))
+        Assert.True(TCcheckBL(LangStr(12)))
+        Assert.Equal({2}, Enumerable.Range(0, E0Mn(E0P(0))).Select(Function(I) E0M(E0P(0), I)))
+        Assert.Equal(2, Forms.AF4.CB通话允许提示音.Items.Count)
+    End Sub
 End Class
