@@ -93,7 +93,7 @@ Public Class AF读频
         Next
         ComCloseD(False)
         '5 转换与刷新
-        If Not CheckReadTo成员数组E0(TVDebug, Errn) Then DSTFF(TVDebug, False, "Read区域 检查错误数=" & Errn, 0)
+        If Not CheckReadTo成员数组E0(TVDebug, Errn) Then Return 读频失败("区域资料错误 " & Errn, "Zone data errors " & Errn)
         Form初始化.WW数组初始化0()
         If Not 读频RR转WW数组() Then Return 读频失败("读频RR转WW数组 失败", "Read data convert failed")
         If Not RR转列表数组(-1) Then Return 读频失败("RR转列表数组 失败", "Read data list failed")

@@ -33,6 +33,8 @@ Module RadioStub
     End Function
     <DllImport("libc")> Private Sub cfmakeraw(t As Byte())
     End Sub
+    <DllImport("libc", SetLastError:=True)> Private Function tcflush(fd As Integer, q As Integer) As Integer
+    End Function
     <DllImport("libc", SetLastError:=True)> Private Function symlink(<MarshalAs(UnmanagedType.LPStr)> target As String, <MarshalAs(UnmanagedType.LPStr)> link As String) As Integer
     End Function
 
@@ -47,7 +49,7 @@ Module RadioStub
         {1, 271}, {2, 2183}, {3, 47}, {4, 10319}, {5, 787}, {6, 2895}, {7, 1103}, {8, 18447},
         {&HA, 49}, {&H20, 47}, {&HFF, 615}, {&H4B, 39}, {&H4D, 16527}}
     Dim Model As String = "TS605D", Version As String = "V1.00", DateS As String = "20240517"
-    Dim Master As Integer
+    Dim Master As Integer, SlaveFd As Integer
 
     Function Main(args As String()) As Integer
         If args.Length < 3 Then
@@ -70,9 +72,9 @@ Module RadioStub
         Dim slave As String = Encoding.ASCII.GetString(nb).TrimEnd(Chr(0))
         ' Our own slave descriptor stays open, so the master never sees a hang-up while the
         ' program closes and opens the port.
-        Dim sfd As Integer = open(slave, O_RDWR Or O_NOCTTY)
+        SlaveFd = open(slave, O_RDWR Or O_NOCTTY)
         Dim t(255) As Byte
-        If tcgetattr(sfd, t) = 0 Then cfmakeraw(t) : tcsetattr(sfd, 0, t)
+        If tcgetattr(SlaveFd, t) = 0 Then cfmakeraw(t) : tcsetattr(SlaveFd, 0, t)
         Try
             IO.File.Delete(link)
         Catch
@@ -169,6 +171,8 @@ Module RadioStub
     End Function
 
     Sub Send(d As Byte())
+        ' A reply the program never read (it closed the port first) is dropped before a new one.
+        tcflush(SlaveFd, 0)
         Dim p As Integer = 0
         Do While p < d.Length
             Dim part(Math.Min(4096, d.Length - p) - 1) As Byte

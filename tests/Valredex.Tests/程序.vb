@@ -24,7 +24,12 @@ Public Module 程序
         If BL Then 消息.Clear()
         计时.Enabled = BL
     End Sub
+    '读频时密码框输入的密码, Nothing = 取消
+    Public 密码 As String
     Private Sub 计时_Tick(sender As Object, e As EventArgs) Handles 计时.Tick
+        If Forms.AFMA IsNot Nothing AndAlso Forms.AFMA.Visible Then
+            If 密码 Is Nothing Then Forms.AFMA.BNcancel.PerformClick() Else Forms.AFMA.TTmima.Text = 密码 : Forms.AFMA.BNok.PerformClick()
+        End If
         For Each F As Form In WF.Application.OpenForms
             If F.GetType.Name.Contains("MessageBox") Then 消息.Add(F.Text) : F.Close() : Exit For
         Next
