@@ -19,6 +19,7 @@ Module Form初始化
         AF2setup()
         AF3setup()
         AF4setup()
+        E0DGV = 0 : E1DGV = 0
         AFE0setup(True, 0)
         AFE1setup1(True, 0)
         AFE4setup()
@@ -26,6 +27,11 @@ Module Form初始化
             Group_ListINIT(False)
             DScan_listINIT(False)
             RxGroup_ListINIT(False)
+            '加密密钥: 密钥名称按 E7P 顺序, 序号 + 1 = CH(,61)
+            AF6数字信道1.CB加密密钥.Items.Clear()
+            For I = 0 To E7num - 1
+                AF6数字信道1.CB加密密钥.Items.Add(E7Namebuf(E7P(I)))
+            Next
             DGV1RI = 0
             AF6DGV1_INIT()
             AF6CHDsetup(0)

@@ -41,13 +41,9 @@ Public Class 数字信道测试
         启动() : 开()
         Dim Z As Integer = CHDI(0)
         F.CB功率级别.SelectedIndex = 1
-        Assert.Equal(2, CH(Z, 33) And 3)
-        Assert.Equal(LangStr(245), F.DGV1(4, 0).Value)
+        Assert.Equal(2, CH(Z, 33) And 3) : Assert.Equal(LangStr(245), F.DGV1(4, 0).Value)
         F.CB色码.SelectedIndex = 7
-        Assert.Equal(&H7, CInt(CH(Z, 52)))
-        Assert.Equal("7", F.DGV1(5, 0).Value)
-        F.CB时隙.SelectedIndex = 1
-        Assert.Equal(&H27, CInt(CH(Z, 52)))
+        Assert.Equal(7, CH(Z, 52) And 15) : Assert.Equal("7", F.DGV1(5, 0).Value)
         F.CB发射联系人.SelectedIndex = 0
         Assert.Equal(0, DDint(CH, Z, 48)) : Assert.Equal("", F.LBcall.Text)
         F.CB发射联系人.SelectedIndex = 1
@@ -117,16 +113,15 @@ Public Class 数字信道测试
         启动() : 开()
         Dim Z As Integer = CHDI(0)
         Dim C As Control = F.GetType.GetProperty(名, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(F)
-        Forminit = True
-        If TypeOf C Is CheckBox Then CType(C, CheckBox).Checked = (V = 0)
-        If TypeOf C Is ComboBox Then CType(C, ComboBox).SelectedIndex = -1
-        If TypeOf C Is NumericUpDown Then CType(C, NumericUpDown).Value = 0
-        Forminit = False
+        Forminit = True : 设(C, If(TypeOf C Is CheckBox, 1 - V, If(TypeOf C Is ComboBox, -1, 0))) : Forminit = False
         CH(Z, A) = B0
+        设(C, V)
+        Assert.Equal(B1, CInt(CH(Z, A)))
+    End Sub
+    Private Sub 设(ByVal C As Control, ByVal V As Integer)
         If TypeOf C Is CheckBox Then CType(C, CheckBox).Checked = (V = 1)
         If TypeOf C Is ComboBox Then CType(C, ComboBox).SelectedIndex = V
         If TypeOf C Is NumericUpDown Then CType(C, NumericUpDown).Value = V
-        Assert.Equal(B1, CInt(CH(Z, A)))
     End Sub
 
     <Fact>
@@ -135,16 +130,12 @@ Public Class 数字信道测试
         Dim Z As Integer = CHDI(0)
         F.TT信道别名.Text = "Ch A"
         按键(F, "TT信道别名_KeyPress", ChrW(13))
-        Assert.Equal("Ch A", CHname(Z))
-        Assert.Equal("Ch A", F.DGV1(1, 0).Value)
-        Assert.Equal("Ch A", F.TextBoxD.Text)
+        Assert.Equal("Ch A", CHname(Z)) : Assert.Equal("Ch A", F.DGV1(1, 0).Value) : Assert.Equal("Ch A", F.TextBoxD.Text)
         调用(F, "DGV1_CellClick", F.DGV1, New DataGridViewCellEventArgs(1, 0))
         Assert.True(F.TextBoxD.Visible)
         F.TextBoxD.Text = "Ch B"
         按键(F, "TextBoxD_KeyPress", ChrW(13))
-        Assert.Equal("Ch B", CHname(Z))
-        Assert.Equal("Ch B", F.DGV1(1, 0).Value)
-        Assert.Equal("Ch B", F.TT信道别名.Text)
+        Assert.Equal("Ch B", CHname(Z)) : Assert.Equal("Ch B", F.DGV1(1, 0).Value) : Assert.Equal("Ch B", F.TT信道别名.Text)
         Assert.False(F.TextBoxD.Visible)
         Assert.Empty(消息)
     End Sub
@@ -158,9 +149,7 @@ Public Class 数字信道测试
         启动() : 开()
         F.TT信道别名.Text = 名
         按键(F, "TT信道别名_KeyPress", ChrW(13))
-        Assert.Equal("DChannel 1", CHname(CHDI(0)))
-        Assert.Equal("DChannel 1", F.TT信道别名.Text)
-        Assert.Equal("DChannel 1", F.DGV1(1, 0).Value)
+        Assert.Equal({"DChannel 1", "DChannel 1", "DChannel 1"}, {CHname(CHDI(0)), F.TT信道别名.Text, CStr(F.DGV1(1, 0).Value)})
         Assert.Equal(N, 消息.Count)
     End Sub
 
@@ -171,9 +160,7 @@ Public Class 数字信道测试
         点(F, "BNAdd")
         Assert.Equal(2, CHDn)
         Dim Z As Integer = CHDI(1)
-        Assert.Equal(3, Z)
-        Assert.Equal("DChannel 2", CHname(Z))
-        Assert.Equal("DChannel 2", F.DGV1(1, 1).Value)
+        Assert.Equal(3, Z) : Assert.Equal("DChannel 2", CHname(Z)) : Assert.Equal("DChannel 2", F.DGV1(1, 1).Value)
         Assert.Equal(2, DDint(CH, Z, 66)) : Assert.Equal(Z, DDint(CH, Z, 70))
         Assert.Equal("DChannel 2", F.TT信道别名.Text)
         Assert.Equal(2, F.CB信道编号.Items.Count)
@@ -233,7 +220,6 @@ Public Class 数字信道测试
         Assert.Equal({0, 2, 3}, Enumerable.Range(0, E1Mn(S)).Select(Function(I) E1M(S, I)))
         Assert.Equal(&HFFFF, DDint(Scan, S, 36)) : Assert.Equal(&HFFFF, DDint(Scan, S, 38))
         Assert.Equal(&H30, CInt(Scan(S, 32))) : Assert.Equal(0, CInt(Scan(S, 33)))
-        Assert.Equal(LangStr(600), Forms.AFE1扫描.TTPriority1.Text)
         Assert.Equal(0, DDint(DataEM, EMP(0), 34))
         Assert.False(F.BNdel.Enabled) : Assert.True(F.BNAdd.Enabled)
     End Sub

@@ -19,6 +19,7 @@ Public Class 资料档测试
         Assert.Equal("Zone 1", E0Namebuf(E0P(0)))
         Assert.Equal("TS-605D", Forms.AF1.TTMcuMode.Text)
         Assert.True(Forms.AF2A.CK数字功能.Checked)
+        Assert.Equal({"Key 1"}, Forms.AF6数字信道1.CB加密密钥.Items.Cast(Of String))
     End Sub
 
     <Fact>
