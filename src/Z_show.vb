@@ -3,7 +3,7 @@ Module Z_show
     '在 min..max 之内返回 D(P), 否则返回预设值 (预设 "" = min)
     Public Function DCheck(ByVal D() As Byte, ByVal P As Integer, ByVal Nmin As Integer, ByVal Nmax As Integer, ByVal DF As Object) As Object
         If D(P) >= Nmin And D(P) <= Nmax Then Return D(P)
-        If DF Is "" Then Return Nmin
+        If "".Equals(DF) Then Return Nmin
         Return DF
     End Function
     Public Function DcheckBL(ByVal D() As Byte, ByVal P As Integer, ByVal Nmin As Integer, ByVal Nmax As Integer, ByVal DF As Object) As Boolean
