@@ -53,11 +53,13 @@ Public Class AF
     Private Sub 参数档Menuitem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 参数档Menuitem.Click
         If Not OpenFileDialogOPEN("") Then Exit Sub
         If OFD.ShowDialog() <> DialogResult.OK Then Exit Sub
-        If File参数档载入(OFD.FileName) Then
-            ALL_LoadformOP()
-        Else
-            FormMsgBox(LangStr(500), &HD5, LangStr(532))
-        End If
+        Try
+            Runcode = File参数档载入(OFD.FileName)
+            If Runcode Then ALL_LoadformOP()
+        Catch ex As Exception
+            Runcode = False
+        End Try
+        If Not Runcode Then FormMsgBox(LangStr(500), &HD5, LangStr(532))
     End Sub
 
     Private Sub 读频Menuitem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 读频Menuitem.Click, Tool读频.Click

@@ -28,10 +28,6 @@ Module AF3_按键
         If WW02(92) = 1 Then L = BSKP4A
         ButtonArraySet(L, BTKS, AF3.CBTKS)
         ButtonArraySet(L, BTKL, AF3.CBTKL)
-        ButtonArraySet(L, BSK1S, AF3.CB短按SK1)
-        ButtonArraySet(L, BSK1L, AF3.CB长按SK1)
-        ButtonArraySet(L, BSK2S, AF3.CB短按SK2)
-        ButtonArraySet(L, BSK2L, AF3.CB长按SK2)
         Dim DF() As Integer = {DFTKS, DFTKL, DFK1S, DFK1L, DFK2S, DFK2S}
         Dim K As Byte
         For I = 0 To 5

@@ -10,6 +10,16 @@ Public Class AFE0区域
         AFE0setup(False, E0DGV)
     End Sub
 
+    ''' <summary>
+    ''' Choosing a member row keeps it for this list and updates the member buttons.
+    ''' </summary>
+    Private Sub DGVM_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DGVM.CellEnter
+        If Forminit Or Not Me.Visible Then Exit Sub
+        If e.RowIndex = -1 Then Exit Sub
+        E0Mp(E0P(E0DGV)) = e.RowIndex
+        BN状态更新(DGVM, DGVU, BNIns, BNMove, BNup, BNdown, 16)
+    End Sub
+
 End Class
 Module AFE0_BN
     ''' <summary>

@@ -34,8 +34,11 @@ Module DCHD数字信道
             .DGV1.Rows.Add(1)
             .DGV1.Item(0, L).Value = L + 1
             .DGV1.Item(1, L).Value = CHname(Z)
-            .DGV1.Item(2, L).Value = CHFreqMHz(Z, 36)
-            .DGV1.Item(3, L).Value = CHFreqMHz(Z, 40)
+            Try
+                .DGV1.Item(2, L).Value = CHFreqMHz(Z, 36)
+                .DGV1.Item(3, L).Value = CHFreqMHz(Z, 40)
+            Catch ex As Exception
+            End Try
             B = CH(Z, 33)
             ' 功率: byte 33 bit 1, as CB功率级别SC stores it
             .DGV1.Item(4, L).Value = LangStr(244 + (B And 2) \ 2)
@@ -63,7 +66,7 @@ Module DCHD数字信道
         Return LangNone
     End Function
     Private Sub CB选中(ByVal CB As ComboBox, ByVal K As Integer)
-        If K < CB.Items.Count Then CB.SelectedIndex = K
+        If K < CB.Items.Count Then CB.SelectedIndex = K Else CB.SelectedIndex = 0
     End Sub
     ''' <summary>
     ''' Shows channel CHDI(L) in the side controls. Each control reads the bits its handler in

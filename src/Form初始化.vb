@@ -13,17 +13,17 @@ Module Form初始化
     End Sub
     '由列表数组填写全部画面
     Public Sub ALL_LoadformOP()
-        Forminit = True
-        AF1.TTMcuMode.Text = Modelname
-        AF1.LLB固件日期.Text = MCUdate
-        AF2setup()
-        AF3setup()
-        AF4setup()
-        E0DGV = 0 : E1DGV = 0
-        AFE0setup(True, 0)
-        AFE1setup1(True, 0)
-        AFE4setup()
-        If CHDn > 0 Then
+        Try
+            Forminit = True
+            AF1.TTMcuMode.Text = Modelname
+            AF1.LLB固件日期.Text = MCUdate
+            AF2setup()
+            AF3setup()
+            AF4setup()
+            E0DGV = 0 : E1DGV = 0
+            AFE0setup(True, 0)
+            AFE1setup1(True, 0)
+            AFE4setup()
             Group_ListINIT(False)
             DScan_listINIT(False)
             RxGroup_ListINIT(False)
@@ -36,12 +36,13 @@ Module Form初始化
             AF6DGV1_INIT()
             AF6CHDsetup(0)
             AF6数字信道1.BNadddel更新()
-        End If
-        DGV2RI = 0
-        AScan_listINIT(False)
-        AF6DGV2_INIT()
-        If CHAn > 0 Then AF6CHAsetup(0)
-        Forminit = False
-        Runcode = True
+            DGV2RI = 0
+            AScan_listINIT(False)
+            AF6DGV2_INIT()
+            If CHAn > 0 Then AF6CHAsetup(0)
+            Runcode = True
+        Finally
+            Forminit = False
+        End Try
     End Sub
 End Module

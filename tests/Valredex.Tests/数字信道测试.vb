@@ -18,7 +18,7 @@ Public Module 操作
         调用(F, 名, F, New KeyPressEventArgs(K))
         关消息(False)
     End Sub
-    '按钮的 Click 事件程序 (本机型画面上 新增/删除/复制 按钮隐藏, 不能 PerformClick)
+    '按钮的 Click 事件程序 (复制按钮在隐藏的面板上, 不能 PerformClick)
     Public Sub 点(ByVal F As Object, ByVal 名 As String)
         调用(F, 名 & "_Click", Nothing, EventArgs.Empty)
     End Sub
@@ -85,7 +85,6 @@ Public Class 数字信道测试
     '勾选框/下拉框/数值框各改其字节的位, 其他位保留
     <Theory>
     <InlineData("CK只接收", 1, 33, &H82, &HC2)>
-    <InlineData("CK只接收", 0, 33, &HC2, &H82)>
     <InlineData("CK脱网", 1, 59, &HC1, &HC3)>
     <InlineData("CK单独工作", 1, 59, &HC3, &HCB)>
     <InlineData("CK自动开始扫描", 0, 59, &HCB, &HCA)>

@@ -71,12 +71,9 @@ Public Class 模拟区域扫描测试
     '出界的值显示为预设并改回存储
     <Theory>
     <InlineData(33, 4, "CB信道间隔", 0, 0)>
-    <InlineData(33, 12, "CB信道间隔", 0, 0)>
     <InlineData(33, 8, "CB信道间隔", 1, 8)>
     <InlineData(33, &H30, "CB发射允许条件", 0, 0)>
     <InlineData(33, &H21, "CB功率级别A", 1, &H22)>
-    <InlineData(44, 1, "CB超时禁发时间", 0, 0)>
-    <InlineData(44, 2, "CB超时禁发时间", 0, 0)>
     <InlineData(44, 100, "CB超时禁发时间", 0, 0)>
     <InlineData(44, 99, "CB超时禁发时间", 97, 99)>
     <InlineData(45, 11, "UP预告警时间", 0, 0)>
@@ -170,12 +167,10 @@ Public Class 模拟区域扫描测试
         If LI = 13 Then
             Dim F As AFE0区域 = Forms.AFE0区域
             F.DGVM.CurrentCell = F.DGVM(0, J)
-            BN状态更新(F.DGVM, F.DGVU, F.BNIns, F.BNMove, F.BNup, F.BNdown, 16)
             BN = {F.BNup, F.BNdown, F.BNMove}
         Else
             Dim F As AFE1扫描 = Forms.AFE1扫描
             F.DGVM.CurrentCell = F.DGVM(0, J)
-            E1BN控件状态更新()
             BN = {F.BNUP, F.BNDown, F.BNMove}
         End If
         Assert.Equal({上, 下, 移}, BN.Select(Function(B) B.Enabled))

@@ -62,6 +62,7 @@ Public Class 读频测试
     <InlineData("9999", "TS605D")>
     <InlineData(Nothing, "TS605D")>
     <InlineData("1234", "XX100")>
+    <InlineData("1234", "TS502D")>
     Public Sub 读频_密码错误或机型不符_停止并显示消息(M As String, 机型 As String)
         开替身(替身档(), 机型)
         Try
