@@ -184,6 +184,7 @@ Module AF2_Setup
 
                     SC.WW02(92) = 2
                     BL = True
+                    AF4machinemodeyset(True)
             End Select
 
 

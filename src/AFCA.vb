@@ -42,6 +42,16 @@ Public Class AFCA
         AF6CHAsetup(DGV2RI)
     End Sub
 
+    ''' <summary>
+    ''' A click on the scan-list cell (column 8) opens LTScan over it; a click elsewhere hides the
+    ''' editors.
+    ''' </summary>
+    Private Sub DGV_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGV.CellClick
+        DGV2控件Hide(False)
+        If e.RowIndex = -1 Or e.ColumnIndex <> 8 Then Exit Sub
+        DGVListboxSHow32(DGV, LTScan, 8, e.RowIndex, DGV(8, e.RowIndex).Value, E1num + 1, CHAn)
+    End Sub
+
     Private Sub CB扫描列表A_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CB扫描列表A.SelectedIndexChanged
         If Forminit Or Not Me.Visible Then Exit Sub
         CB扫描列表SCA(CB扫描列表A.SelectedIndex)
@@ -68,6 +78,7 @@ Public Class AFCA
 
     Private Sub CK尾音消除_CheckedChanged(sender As Object, e As EventArgs) Handles CK尾音消除.CheckedChanged
         If Forminit Or Not Me.Visible Then Exit Sub
+        CH_CKSET(CHAI(DGV2RI), 56, &H10, CK尾音消除.Checked)
         TailEnable(CK尾音消除.Checked)
     End Sub
 

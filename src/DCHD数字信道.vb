@@ -83,7 +83,7 @@ Module DCHD数字信道
             .LBCHno.Text = CStr(L + 1)
             .TT信道别名.Text = CHname(Z)
             Try
-                .DGV1.Rows(L).Cells(0).Selected = True
+                .DGV1.CurrentCell = .DGV1.Item(0, L)
             Catch ex As Exception
             End Try
             Forminit = True

@@ -14,6 +14,6 @@ Module SC_AT
         Next
         ' Without CL the port stays open.
         If CL Then ComCloseD(False)
-        Return False
+        Return re
     End Function
 End Module

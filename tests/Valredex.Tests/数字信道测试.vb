@@ -153,7 +153,7 @@ Public Class 数字信道测试
     End Sub
 
     <Fact>
-    Public Sub 新增_加一信道到最后一列()
+    Public Sub 新增_加一信道到最后一列_随即删除删去新增者()
         启动() : 开()
         Assert.False(F.BNdel.Enabled)
         点(F, "BNAdd")
@@ -164,6 +164,8 @@ Public Class 数字信道测试
         Assert.Equal("DChannel 2", F.TT信道别名.Text)
         Assert.Equal(2, F.CB信道编号.Items.Count)
         Assert.True(F.BNdel.Enabled)
+        点(F, "BNdel")
+        Assert.Equal(1, CHDn) : Assert.Equal("DChannel 1", CHname(CHDI(0))) : Assert.Equal("DChannel 1", F.DGV1(1, 0).Value)
     End Sub
 
     <Fact>

@@ -45,6 +45,34 @@ Public Class 模拟区域扫描测试
         Assert.False(F.CB亚音编码.Enabled)
     End Sub
 
+    '表格扫描列表格 (第8列) 点击开 LTScan, 选择存字节54; 点别格关闭
+    <Fact>
+    Public Sub 模拟表格_扫描列表格点击选择()
+        启动() : 开画面(18)
+        Dim F As AFCA = Forms.AFCA
+        Dim K As Integer = 1 - CH(CHAI(0), 54)
+        调用(F, "DGV_CellClick", F.DGV, New DataGridViewCellEventArgs(8, 0))
+        Assert.True(F.LTScan.Visible)
+        F.LTScan.SelectedIndex = K
+        Assert.Equal(K, CInt(CH(CHAI(0), 54))) : Assert.Equal(F.LTScan.Items(K), F.DGV(8, 0).Value)
+        调用(F, "DGV_CellClick", F.DGV, New DataGridViewCellEventArgs(8, 0))
+        调用(F, "DGV_CellClick", F.DGV, New DataGridViewCellEventArgs(1, 0))
+        Assert.False(F.LTScan.Visible)
+    End Sub
+
+    '尾音消除 = 字节56 位4, 重新显示该信道时保留
+    <Fact>
+    Public Sub 模拟信道_尾音消除存字节56位4()
+        启动() : 开画面(18)
+        Dim F As AFCA = Forms.AFCA
+        F.CK尾音消除.Checked = True
+        Assert.Equal(&H10, CH(CHAI(0), 56) And &H10)
+        F.CK尾音消除.Checked = False
+        Assert.Equal(0, CH(CHAI(0), 56) And &H10)
+        AF6CHAsetup(0)
+        Assert.False(F.CK尾音消除.Checked)
+    End Sub
+
     '亚音码 (低字节, 类型+高位): CTCSS / DCS 正码 &H80 / 反码 &HC0; 无效码显示"无"并存为 FF FF
     <Theory>
     <InlineData(&H70, &H6, "67.0", &H70, &H6)>

@@ -89,6 +89,16 @@ Public Class 读频测试
     End Sub
 
     <Fact>
+    Public Sub AT版本查询_替身回答()
+        开替身(替身档(), "TS605D")
+        Try
+            Assert.True(ATDmoverq_get(True))
+        Finally
+            关替身()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Send22A_只接受长度与帧头都对的回复()
         开替身(替身档(), "TS605D")
         Try

@@ -99,4 +99,16 @@ Public Class 资料档测试
         Assert.Equal({2}, Enumerable.Range(0, E0Mn(E0P(0))).Select(Function(I) E0M(E0P(0), I)))
         Assert.Equal(2, Forms.AF4.CB通话允许提示音.Items.Count)
     End Sub
+    '模拟资料档之后打开数字资料档 (通话允许提示音 序号2): 提示音画面回到数字形式
+    <Fact>
+    Public Sub 模拟档之后打开数字档_提示音恢复数字形式()
+        Dim PH As String = 新档("analog2.dat")
+        改字节(PH, "02", 92, 1)
+        Assert.True(打开(PH))
+        改字节(PH, "02", 92, 2) : 改字节(PH, "02", 100, 8)
+        Assert.True(打开(PH))
+        Assert.Empty(消息)
+        Assert.Equal(4, Forms.AF4.CB通话允许提示音.Items.Count)
+        Assert.Equal(2, Forms.AF4.CB通话允许提示音.SelectedIndex)
+    End Sub
 End Class
