@@ -228,7 +228,7 @@ Module AF2_Setup
                 ' 1.
                 If BYC2 = 0 Or BYC2 > 9 Then
 
-                    SC.WW02(P) = BY Or 1
+                    SC.WW02(P) = (SC.WW02(P) And &HF0) Or 1
 
 
                     BYC2 = 1

@@ -577,7 +577,7 @@ Partial Public Class AF6数字信道1
             UPDrxfreq.Value = f : UP接收频率.Value = f
             DGV1.Rows(DGV1RI).Cells(2).Value = f
             FreqToCH(CH, CHDI(DGV1RI), 36, f)
-            If UP发射频率.Value = UP接收频率.Value Then CK脱网.Enabled = False Else CK脱网.Enabled = True : CB时隙.Enabled = True
+            If UP发射频率.Value = UP接收频率.Value Then CK脱网.Enabled = False : CB时隙.Enabled = False Else CK脱网.Enabled = True : CB时隙.Enabled = True
         Catch ex As Exception
         End Try
         Forminit = False

@@ -766,13 +766,13 @@ Partial Public Class AF6数字信道1
     End Sub
 
     ''' <summary>
-    ''' 190 clears bit 6 (value 64) and also bit 0, so bit 0 ends up zero whether or not the box is
-    ''' ticked. Example: 65 becomes 0 when unticked and 64 when ticked.
+    ''' 191 clears only bit 6 (value 64); the other bits are kept. Example: 65 becomes 1 when
+    ''' unticked and 65 when ticked.
     ''' </summary>
     Private Sub CK只接收_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CK只接收.CheckedChanged
         If Forminit Or Not Me.Visible Then Exit Sub
         Dim Z As Integer = Zdgv1控件Hide()
-        Dim Data1 As Byte = CH(Z, 33) And 190
+        Dim Data1 As Byte = CH(Z, 33) And 191
         If CK只接收.Checked Then Data1 = Data1 Or 64
         CH(Z, 33) = Data1
         ' The receive-only state is passed on as its inverse.

@@ -51,6 +51,7 @@ Sub AFE0_ANAset() '由通道的禁止,更新区域成员,并更新区域名称
         E0z(J)=1
         E0M(J,0)=J
         E0Namebuf(J)="Zone 1" 
+        E0num = 1
     Else
         E0num = K
         For Ix = 0 To K - 1

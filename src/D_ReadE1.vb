@@ -34,14 +34,14 @@ Module D_ReadE1
             ' In reply mode 1 the channel sits in bytes 34-35. If that channel no longer exists,
             ' the mode falls back to 0 and both bytes become 255.
             If B = 1 Then
-                I = Scan(C, 34)
-                If CH(I, 32) = 0 Then
+                I = DDint(Scan, C, 34)
+                If I > 256 OrElse CH(I, 32) = 0 Then
                     Scan(C, 34) = 255
                     Scan(C, 35) = 255
                     Scan(C, 33) = 0
                 End If
             End If
-            I = Scan(C, 34)
+            I = DDint(Scan, C, 34)
             If I <> &HFFFF And I <> 0 Then
                 If CH(I, 32) = 0 Then
                     Scan(C, 34) = 255
@@ -50,7 +50,7 @@ Module D_ReadE1
             End If
             ' Priority channel 1 sits in bytes 36-37. When it is gone, both bytes become 255 and
             ' bits 0-1 of byte 32 are cleared (And 252).
-            I = Scan(C, 36)
+            I = DDint(Scan, C, 36)
             If I <> &HFFFF And I <> 0 Then
                 If CH(I, 32) = 0 Then
                     Scan(C, 36) = 255
@@ -60,7 +60,7 @@ Module D_ReadE1
             End If
             ' Priority channel 2 sits in bytes 38-39; clearing it drops bits 2-3 of byte 32 (And
             ' 243).
-            I = Scan(C, 38)
+            I = DDint(Scan, C, 38)
             If I <> &HFFFF And I <> 0 Then
                 If CH(I, 32) = 0 Then
                     Scan(C, 38) = 255

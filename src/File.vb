@@ -22,6 +22,7 @@ Module File
             Runcode = True
         Catch
             Runcode = False
+            If reader IsNot Nothing Then reader.Close()
         End Try
         FileLoad = Runcode
     End Function
@@ -204,8 +205,7 @@ nn:
             DSTFF(TVDebug, True, "RR to WW 移转失败!", 0)
             Return False
         End Try
-        WW转列表数组()
-        Return True
+        Return WW转列表数组()
     End Function
     Public Function DataFile_load1(Filename As String) As Boolean
         Dim A As Integer
@@ -570,23 +570,23 @@ nn:
     End Sub
     Public Function WW转列表数组() As Boolean
         Try
-            Call DataTo成员数组E0()
+            Runcode = DataTo成员数组E0()
         Catch
-            DSTFF(TVDebug, True, "移转失败:区域", 0)
-            Return False
+            Runcode = False
         End Try
+        If Not Runcode Then DSTFF(TVDebug, True, "移转失败:区域", 0) : Return False
         Try
-            Call DataTo成员数组E1()
+            Runcode = DataTo成员数组E1()
         Catch
-            DSTFF(TVDebug, True, "移转失败:SCAN", 0)
-            Return False
+            Runcode = False
         End Try
+        If Not Runcode Then DSTFF(TVDebug, True, "移转失败:SCAN", 0) : Return False
         Try
             Runcode = DataTo成员数组E4()
         Catch
-            DSTFF(TVDebug, True, "移转失败:联系人 " & Runng, 0)
-            Return False
+            Runcode = False
         End Try
+        If Not Runcode Then DSTFF(TVDebug, True, "移转失败:联系人 " & Runng, 0) : Return False
         Try
             Runcode = DataTo成员数组E5()
         Catch
@@ -760,15 +760,17 @@ nn:
                 列表数 = 列表数 + 1
 
                 ' Byte 3 of each entry is its order index. RRx maps that index to the entry
-                ' number, so E7P lists entries in stored order rather than slot order; with
-                ' duplicate indexes the later entry wins.
+                ' number, so E7P lists entries in stored order rather than slot order; a
+                ' duplicate index takes the next free one.
                 IDX = DD(RRI, 3) '内序号
+                Do While RRx(IDX) > 0 : IDX = IDX + 1 : Loop
                 RRx(IDX) = RRI
             End If
         Next
-        For RRj = 0 To 最大列数 - 1
-            i = RRx(RRj + 1)
-            If i > 0 Then E7P(RRj) = i
+        RRI1 = 0
+        For RRj = 0 To UBound(RRx)
+            i = RRx(RRj)
+            If i > 0 Then E7P(RRI1) = i : RRI1 = RRI1 + 1
         Next
 
         ' The byte at &H8C is set to &H42 unless it is already &H42 or &H43.
@@ -788,8 +790,7 @@ nn:
         Dim RRJ0 As Integer
         Dim RRn As Integer
         Dim RRj1 As Integer
-        ' This relies on E7P(0) to E7P(E7num-1) all holding entry numbers, which holds only when
-        ' the order indexes run 1 to E7num without gaps.
+        ' E7P(0) to E7P(E7num-1) hold the entry numbers in order, with no gaps.
         For RRi = 0 To E7num - 1
             RRJ = E7P(RRi)
             Ktype = DataE7(RRJ, 2)

@@ -172,7 +172,7 @@ J0:
             Mn = Dint(D, P + 56)
             If Mn = 0 Or Mn = 65535 Then GoTo J0
             '先复制扫描表到数组
-            For k = 0 To 90
+            For k = 0 To 89
                 Scan(Li, k) = D(P + k)
             Next
             E1Namebuf(Li) = DDtoUniName(D, P, 16)
@@ -464,7 +464,7 @@ JK0:
             E7Namebuf(Li) = DDtoUniName(D, P + 4, 16)
             E7Z(Li) = 1
 
-            For k = 0 To 68
+            For k = 0 To 67
                 DataE7(Li, k) = D(P + k)
             Next k
             u0 = RR02(P + 1)

@@ -99,7 +99,7 @@ Done:
                                 okk = 1
                             Else
                                 okk = 0
-                                If InStr(ModelnameR.ToUpper, MCUname) > 0 Then okk = 1
+                                If InStr(ModelnameR.ToUpper, MCUname.ToUpper) > 0 Then okk = 1
                             End If
                     End Select
                 End If

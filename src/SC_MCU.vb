@@ -33,6 +33,7 @@ Module SC_MCU
         ' Cleared first so a failed check leaves no stale model name.
         ModelnameR = ""
         MCUversionR = ""
+        MCUdateR = ""
         If OP Then
             com1 = Com可用清单(0)
             If com1 = "" Then Return False

@@ -84,7 +84,7 @@ Public Class 数字信道测试
 
     '勾选框/下拉框/数值框各改其字节的位, 其他位保留
     <Theory>
-    <InlineData("CK只接收", 1, 33, &H82, &HC2)>
+    <InlineData("CK只接收", 1, 33, &H83, &HC3)>
     <InlineData("CK脱网", 1, 59, &HC1, &HC3)>
     <InlineData("CK单独工作", 1, 59, &HC3, &HCB)>
     <InlineData("CK自动开始扫描", 0, 59, &HCB, &HCA)>

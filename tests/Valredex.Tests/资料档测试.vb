@@ -53,6 +53,27 @@ Public Class 资料档测试
         Assert.Equal("Message 1", EMLNamebuf(EMLP(0)))
     End Sub
 
+    '列表转换失败 (区域成员0 / 扫描成员>256 / 联系人类型3): 参数档载入回报失败
+    <Theory>
+    <InlineData("07", 52, 0)>
+    <InlineData("06", 75, 2)>
+    <InlineData("04", 52, 3)>
+    Public Sub 参数档载入_列表转换失败回报失败(SS As String, A As Integer, B As Integer)
+        Dim PH As String = 新档("badparam.dat")
+        改字节(PH, SS, A, B)
+        Assert.False(File参数档载入(PH))
+    End Sub
+
+    '密钥内序号 (字节3) 有空缺又有重复: 照样载入, 按内序号列出
+    <Fact>
+    Public Sub 参数档载入_密钥内序号空缺重复()
+        Dim PH As String = 新档("keys.dat")
+        改字节(PH, "02", 147, 2)
+        改字节(PH, "02", 212, 2, 10, 1, 2)
+        Assert.True(File参数档载入(PH))
+        Assert.Equal({1, 2}, {E7P(0), E7P(1)})
+    End Sub
+
     <Fact>
     Public Sub 旧格式模式0_用单字节列号()
         Dim PH As String = 新档("mode0.dat")
@@ -98,6 +119,17 @@ Public Class 资料档测试
         Assert.True(TCcheckBL(LangStr(12)))
         Assert.Equal({2}, Enumerable.Range(0, E0Mn(E0P(0))).Select(Function(I) E0M(E0P(0), I)))
         Assert.Equal(2, Forms.AF4.CB通话允许提示音.Items.Count)
+    End Sub
+    '各区域只有数字信道: 只剩重建的区域1
+    <Fact>
+    Public Sub 数字功能关闭_区域全空时只留重建的区域()
+        Dim PH As String = 新档("analog0.dat")
+        改字节(PH, "07", 50, 1, 0, 1, 0)
+        改字节(PH, "07", 118, 1, 0, 1, 0)
+        改字节(PH, "02", 92, 1)
+        Assert.True(打开(PH))
+        Assert.Equal(1, E0num)
+        Assert.Equal(1, Forms.AFE0区域.DGV.Rows.Count)
     End Sub
     '模拟资料档之后打开数字资料档 (通话允许提示音 序号2): 提示音画面回到数字形式
     <Fact>
