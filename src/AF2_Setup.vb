@@ -301,7 +301,6 @@ Module AF2_Setup
     End Sub
     Sub CloseALLMenuItemClick()
 
-        Dim STR1 As Object
         Dim TI, II, P As Integer
 
 
@@ -314,8 +313,6 @@ Module AF2_Setup
             ' Removal runs from the end for the same index-shift reason.
             For II = TI - 1 To 0 Step -1
                 P = TCTabPages语言index(II)
-                STR1 = LangStr(P)
-
                 TCremove1(II, P, False)
                 .TC.TabPages.RemoveAt(II)
             Next
@@ -324,7 +321,6 @@ Module AF2_Setup
     End Sub
     Sub CloseALLMenuItemDigital()
 
-        Dim STR1 As Object
         Dim TI, II, P As Integer
         Dim STR2 As String
         With AF
@@ -346,7 +342,6 @@ Module AF2_Setup
                     Case LangStr(18)
                     Case Else
                         P = TCTabPages语言index(II)
-                        STR1 = LangStr(P)
                         TCremove1(II, P, False)
                         .TC.TabPages.RemoveAt(II)
 

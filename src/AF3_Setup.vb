@@ -143,9 +143,7 @@ Module AF3_Setup
     Sub BNselect(BN As Object, P As Integer, BKKK() As Byte, DFindex As Integer)
         Dim BL As Byte
         Dim II As Integer
-        Dim STR As String
         II = KeyCodeIndex_Find(BKKK, P, DFindex, BL)
-        STR = Csetting.LS(Csetting.LangCode, 600 + BL)
         Try
             ' An index the list cannot hold is ignored, and the old selection remains.
             BN.SelectedIndex = II

@@ -1,7 +1,6 @@
 Module AF4_Setup
 
     Function AF4setup() As Boolean
-        Dim bl As Boolean
         Dim i As Integer
         Dim j As Byte
         With AF4

@@ -16,17 +16,9 @@ Partial Public Class AF6数字信道1
             Group_ListINIT(False)
             DScan_listINIT(False)
             RxGroup_ListINIT(False)
-            Dim chData As Byte
-            Dim z As Integer
-            z = CHDI(0)
-            chData = CH(z, 45)
-
             DGV1RI = 0
             AF6DGV1_INIT()
             FreqBandSelect()
-            z = CHDI(0)
-            chData = CH(z, 45)
-
             AF6CHDsetup(DGV1RI)
             D_Lang.AF数字信道_Lang()
             BNadddel更新()
@@ -56,9 +48,6 @@ Partial Public Class AF6数字信道1
     ''' it repaints once at the new size.
     ''' </summary>
     Private Sub AF6数字信道1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
-        Dim H As Integer = Me.Height
-        Dim cr As Integer = H - 66
-        Dim T As Integer = CHDn * 23 + 28
         Dim W As Integer = Me.Width
         DGV1.Visible = False
         If W > 1230 Then

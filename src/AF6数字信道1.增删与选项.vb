@@ -74,7 +74,7 @@ Partial Public Class AF6数字信道1
         Try
 
             Dim number As String     '别名
-            Dim Fn, DN As Integer
+            Dim Fn As Integer
 
             For l = 1 To N
                 If CHAn + CHDn = 256 Then Exit For
@@ -103,7 +103,6 @@ Partial Public Class AF6数字信道1
                 CH(Fn, 60) = &H80 : CH(Fn, 61) = &H1 : CH(Fn, 62) = &HF0 : CHsetV(Fn, 63, 71, 0)
 
 
-                DN = CHDn + 1
                 ' Byte 66 holds the 1-based channel number, so the third digital channel stores 3.
                 ' Byte 70 holds its own slot Fn.
                 IntToDD(CH, Fn, 66, CHDn + 1)
@@ -128,7 +127,7 @@ Partial Public Class AF6数字信道1
     Sub ADD数字信道1(N As Integer)
 
         Dim number As String     '别名
-        Dim Fn, DN As Integer
+        Dim Fn As Integer
 
         ' Fn first holds the count of free slots. With 250 used, 6 are free and N is capped to 6.
         Fn = 256 - CHDn - CHAn
@@ -161,7 +160,6 @@ Partial Public Class AF6数字信道1
                 CH(Fn, 60) = &H80 : CH(Fn, 61) = &H1 : CH(Fn, 62) = &HF0 : CHsetV(Fn, 63, 71, 0)
 
 
-                DN = CHDn + 1
                 IntToDD(CH, Fn, 66, CHDn + 1)
                 IntToDD(CH, Fn, 70, Fn)
 
@@ -216,7 +214,6 @@ Partial Public Class AF6数字信道1
         Forminit = False
         Dim F0, F1, DN, NA As Integer
         Dim NL() As Integer
-        Dim bl As Boolean
 
         ' The slot is read before CHDI is shifted. F1 keeps it for the zone and scan cleanup
         ' below.
@@ -252,7 +249,6 @@ Partial Public Class AF6数字信道1
         DCHD数字信道.移除成员(E0P, E0num, E0M, E0Mn, F1)   'Return E0num没有排空E0P不含有区域成员号
         '未成员区域须要删除或省略
         '找出有成员的区域
-        bl = False
         ' NL has room for 16 zone indexes, so E0num is assumed never to exceed 16.
         ReDim NL(15) : NA = 0
         ' Zones left with no members lose their name and E0z flag and drop out of E0P. The
@@ -508,8 +504,6 @@ Partial Public Class AF6数字信道1
     End Sub
 
     Private Sub Panel1_Resize(sender As Object, e As EventArgs) Handles Panel1.Resize
-        Dim w As Integer
-        w = Panel1.Height
     End Sub
 
     Private Sub CK频率同步_CheckedChanged(sender As Object, e As EventArgs) Handles CK频率同步.CheckedChanged

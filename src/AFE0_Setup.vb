@@ -7,7 +7,7 @@ Sub AFE0_ANAset() '由通道的禁止,更新区域成员,并更新区域名称
     Dim Ix,J,Jn ,K,Z As Integer
     '---------------------------------------------
     Dim TT(100) as integer
-    Dim TTN, Nz, E0buf as Integer
+    Dim Nz, E0buf as Integer
     '---------
     For Ix = 0 To E0num - 1
         J = E0P(Ix)
@@ -28,7 +28,7 @@ Sub AFE0_ANAset() '由通道的禁止,更新区域成员,并更新区域名称
     Next Ix
     '-----------------------------------------
     Dim E0buf1(15)as Integer
-    Dim J0,Ka As Integer
+    Dim J0 As Integer
     K = 0
     For Ix = 0 To E0num - 1
         J = E0P(Ix)

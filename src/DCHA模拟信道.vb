@@ -4,7 +4,7 @@ Module DCHA模拟信道
     Function AF6DGV2_INIT() As Object
         Forminit = True
         FreqBandSelect()
-        Dim CHi, CHA As Integer
+        Dim CHi As Integer
 
         With AFCA
             .DGV.Rows.Clear()
@@ -154,11 +154,10 @@ Module DCHA模拟信道
     End Sub
 
     Function AF6CHAsetup(ByVal L As Integer) As Boolean
-        Dim CKL, CKL1, PP As Integer
+        Dim PP As Integer
         Dim CKLb, CKL1b As Byte
         Dim CKL2 As Object
         Dim CH0i As Integer = CHAI(L)
-        Dim tex As String
         Forminit = True
         FreqBandSelect()
 
@@ -393,7 +392,7 @@ Module DCHA模拟信道
         Return True
     End Function
     Sub AScan_listINIT(ByVal BL As Boolean)
-        Dim ii, LX, HG As Integer
+        Dim HG As Integer
         With AFCA
 
             Try
@@ -626,9 +625,7 @@ Module DCHA模拟信道
         Dim A0 As Integer = DGV.GetCellDisplayRectangle(CI, 0, False).Y
         Dim A1 As Integer = 23
         Dim A3 As Integer = DGV.GetCellDisplayRectangle(CI, L, False).Y
-        Dim A4 As Integer = DGV.GetCellDisplayRectangle(CI, 0, False).Height
         Dim SXTK As Integer = 17
-        Dim SHOWNUM As Integer = Num
         Dim DGVH As Integer = DGV.Height
 
         Dim LISTH As Integer
@@ -674,16 +671,8 @@ Module DCHA模拟信道
     ''' This variant always opens at the first row with a fixed height of 145 px.
     ''' </summary>
     Sub DGVListboxSHow32(ByVal DGV As DataGridView, ByVal OB As ListBox, ByVal CI As Integer, ByVal L As Integer, ByVal S As String, ByVal Num As Integer, ByVal DGVn As Integer)
-        Dim A0 As Integer = DGV.GetCellDisplayRectangle(CI, 0, False).Y
-        Dim A1 As Integer = 23
         Dim A3 As Integer = DGV.GetCellDisplayRectangle(CI, L, False).Y
-        Dim A4 As Integer = DGV.GetCellDisplayRectangle(CI, 0, False).Height
-        Dim SXTK As Integer = 17
-        Dim SHOWNUM As Integer = Num
-        Dim DGVH As Integer = DGV.Height
-
         Dim LISTH As Integer
-        Dim NNN As Integer = A0 + A1 * DGVn
         '单行23
         With OB
             Forminit = True
@@ -714,7 +703,6 @@ Module DCHA模拟信道
         Dim DGVH As Integer = DGV.Height
         Dim DGVCS As Integer = DGVH - A5
         Dim SXTK As Double = 16
-        Dim LISTH0 As Integer = Num * SXTK
         Dim LISTH As Integer = Num * SXTK + SXTK
         Dim NNN As Integer = DGVH - A4
 
@@ -755,9 +743,7 @@ Module DCHA模拟信道
         Dim A0 As Integer = DGV.GetCellDisplayRectangle(CI, 0, False).Y
         Dim A1 As Integer = 23
         Dim A3 As Integer = DGV.GetCellDisplayRectangle(CI, L, False).Y
-        Dim A4 As Integer = DGV.GetCellDisplayRectangle(CI, 0, False).Height
         Dim SXTK As Integer = 17
-        Dim SHOWNUM As Integer = Num
         Dim DGVH As Integer = 645
         Dim LISTH As Integer
         Dim NNN As Integer = A0 + A1 * DGVn

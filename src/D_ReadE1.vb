@@ -354,17 +354,14 @@ Module D_ReadE1
     End Sub
     Public Sub 更新DGUE1(ByVal DGU As DataGridView, ByVal NAME() As String, ByVal N As Integer, ByVal UU() As Integer, ByRef UP() As Integer, ByVal II() As Integer)
         Dim K As Integer
-        Dim N1 As Integer = 0
-        Dim s1 As Object
         Forminit = True
         With DGU
             DGU.Rows.Clear()
             If N = 0 Then
             Else
                 For K = 0 To N - 1
-                    s1 = UP(K)
                     .Rows.Add(1)
-                    .Rows(K).Cells(0).Value = NAME(s1)
+                    .Rows(K).Cells(0).Value = NAME(UP(K))
                 Next
                 .RefreshEdit()
             End If
@@ -455,7 +452,6 @@ Module D_ReadE1
     Public Sub E1参数初始化(ByVal 列号 As Integer)
         Dim I As Integer
         Dim K As Integer
-        Dim M As String
         Dim B As Byte
         Dim Z As Integer
         Z = E1P(列号)
@@ -478,7 +474,6 @@ Module D_ReadE1
                 Case 1 '发定信道
                     K = DDint(Scan, Z, 34)
                     If K <> 65535 Then
-                        M = CHname(K)
                         更新CB指定信道()
                         Dim N As Integer = -1
                         For I = 0 To .CB指定信道.Items.Count - 1
@@ -604,8 +599,7 @@ Module D_ReadE1
         Return 16776415
     End Function
     Public Function E4ID_检查全呼() As Boolean
-        Dim Z, T As Integer
-        T = 3
+        Dim Z As Integer
         With AFE4联系人
             .DGV.Refresh()
             For I = 0 To E4num - 1

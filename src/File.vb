@@ -123,7 +123,6 @@ circ:
             End If
             GoTo nn
         End If
-feemoh:
         Try
             ' The working arrays are initialised before RRtoWW1 copies the file data into them.
             Call Form初始化.WW数组初始化0()
@@ -350,14 +349,12 @@ nn:
         Dim s2 As String
         Dim n As Byte
         Dim k As Integer
-        Dim z0 As Object
         Dim vec As Integer = UBound(D)
         For i = 0 To STL - 1
             P = i * 2 + 1 : s2 = Mid(s0, P, 2)
             Try
                 n = CByte("&H" & s2)
             Catch ex As Exception
-                z0 = "参数不是16进制" & s2
                 DSTFF(TVDebug, False, "数据格式错误 " & s, 0)
                 DSTFF(TVDebug, False, "数据格式错误 [" & P & "] " & s2, 0)
                 Return False
@@ -387,14 +384,12 @@ nn:
         Dim s2 As String
         Dim n As Byte
         Dim k As Integer
-        Dim z0 As Object
         Dim vec As Integer = UBound(D)
         For i = 0 To STL - 1
             P = i * 2 + 1 : s2 = Mid(s0, P, 2)
             Try
                 n = CByte("&H" & s2)
             Catch ex As Exception
-                z0 = "参数不是16进制" & s2
                 DSTFF(TVDebug, False, "数据格式错误 " & s, 0)
                 DSTFF(TVDebug, False, "数据格式错误 [" & P & "] " & s2, 0)
                 Return False
@@ -418,12 +413,10 @@ nn:
     '====================================================
     Public Function RRtoWW1() As Boolean
         Dim Pstart As Integer = &H10
-        Dim fwStr As String
         Try
             FFtoWW(RR01, WW01, Pstart, 655 - 384)
             FFtoWW(RR02, WW02, Pstart, 2438 - 255)
             FFtoWW(RR03, WW03, Pstart, 303 - 256)
-            fwStr = Array_string(WW03, &H10, 303 - 256)
             FFtoWW(RR04, WW04, Pstart, 10575 - 256)
             FFtoWW(RR05, WW05, Pstart, 1043 - 256)
             FFtoWW(RR06, WW06, Pstart, 3151 - 256)
@@ -672,7 +665,6 @@ nn:
     Public Function DataTo成员数组E5() As Boolean
         Dim P1 As Integer
         Dim [Enum] As Integer
-        Dim n As Integer
         Dim nn As Integer
         Dim m As Integer
         Runng = ""
@@ -684,7 +676,6 @@ nn:
                 ' 32 groups of 72 bytes start at 8016; group 1 starts at 8088.
                 P = 8016 + i * 72
                 [Enum] = i + 1
-                n = WW04(P + 65)
                 m = WW04(P + 64) '数量,第一个成员号
                 ' A member count of 0 or 255 marks an unused slot. It is skipped rather than
                 ' ending the list, and counts above 16 fail the load.
@@ -825,7 +816,6 @@ nn:
         Dim RRi1 As Integer
         Dim RR1 As Integer
         Dim RRI2 As Integer
-        Dim S As String
         For i = 1 To 最大列数
             RRx(i) = 0
         Next i
@@ -871,7 +861,6 @@ nn:
             i = RRx(j + 1)
             If i > 0 Then EMLP(j) = i
         Next
-        S = 别名(1)
     End Sub
     Public Sub DatatoDDEM(D() As Byte, DD(,) As Byte, 最大列数 As Integer, 起始位 As Integer, 每列字节数 As Integer, P列号 As Integer, 列号字节数 As Integer, ByRef 列表数 As Integer, 列号名称 As String, 别名() As String)
         Dim PP As Integer

@@ -3,7 +3,6 @@ Imports Valredex.Z_Disp
 Imports Valredex.SC
 Imports Valredex.File_Save
 Imports Valredex.Z_SUB
-Imports Valredex.VoiceBox
 Imports Valredex.D_Lang
 Imports Valredex.AF1_Setup基本信息
 Module RW
@@ -95,9 +94,7 @@ J0:
     ''' </summary>
     Function DtoE0(ByVal D() As Byte, ByVal JJ As Integer, ByVal LNP As Integer, wn As Integer) As Boolean
         Dim Mn As Integer
-        Dim Chi As Integer
         Dim Chii As Integer
-        Dim u0 As Object
         Dim Li As Integer
         Dim listn As Integer
         E0num = 0
@@ -105,7 +102,6 @@ J0:
         listn = 0
         For i = 0 To 15
             P = JJ + i * 68
-            u0 = Array_string(D, P, P + 68 - 1)
             If wn = 1 Then Li = D(P + LNP)
             If wn = 2 Then Li = Dint(D, P + LNP)
             ' 65535 in the number, or 0 or 65535 in the count, marks an unused slot.
@@ -293,8 +289,7 @@ JK0:
 
 
     Function DtoE4(ByVal D() As Byte, ByVal JJ As Integer, ByVal LNP As Integer, wn As Integer, Disp As Boolean) As Boolean
-        Dim Mn As Integer
-        Dim u0, u1, u2 As Object
+        Dim u0, u1 As Object
         Dim quanhu As Integer
         Dim Li As Integer
         Dim listn As Integer
@@ -368,8 +363,6 @@ JK0:
     Function DtoE5(ByVal D() As Byte, ByVal JJ As Integer, ByVal LNP As Integer, wn As Integer, Disp As Boolean) As Boolean
         Dim Mn As Integer
         Dim listn As Integer
-        Dim u0 As Object
-        Dim u1 As Integer
         Dim Li As Integer
         Dim Chii As Integer
 
@@ -381,8 +374,6 @@ JK0:
         Try
             For i = 0 To 31
                 P = JJ + i * 72
-                u0 = Array_string(D, P, P + 72 - 1)
-                u1 = WW04(P + 65)
                 If wn = 1 Then Li = D(P + LNP)
                 ' Li is read only for one-byte numbers. With any other wn it stays 0, and every
                 ' record is skipped.
@@ -441,7 +432,7 @@ JK0:
         End If
     End Function
     Function DtoE7(ByVal D() As Byte, ByVal JJ As Integer, ByVal LNP As Integer, wn As Integer, Disp As Boolean) As Boolean
-        Dim u0, u1, u2 As Object
+        Dim u0 As Object
         Dim xy As Byte
         Dim ret As String
         Dim ret1 As Object
@@ -457,7 +448,6 @@ JK0:
         E7Namebuf(0) = LangStr(600)
         For i = 0 To 29
             P = JJ + i * 68
-            ret = Array_string(RR02, P, P + 68 - 1)
             If wn = 1 Then Li = D(P + LNP)
             If Li > 30 Or Li = 0 Then GoTo JK0
             E7ID(Li) = Li
