@@ -259,7 +259,7 @@ Module AF3_Setup
         Dim X As Integer
         Forminit = True
         With AF3.DGV
-            .Rows(L).Cells(1).Value = LangStr(600)
+            .Rows(L).Cells(1).Value = LangNone
             For X = 2 To 4
                 OneKeynone1(L, X)
             Next

@@ -121,7 +121,7 @@ Module AF6_Setup
             ' Mirroring the index into the grid, the combo and the list raises their change
             ' events. Forminit stops those events from re-entering this handler.
             Forminit = True
-            .DGV1.Rows(DGV1RI).Cells(4).Value = LangStr(244 + Y)
+            .DGV1.Rows(DGV1RI).Cells(4).Value = 功率表(Y)
             .CB功率级别.SelectedIndex = Y
             .LTpower.SelectedIndex = Y
             .LTpower.Visible = False    

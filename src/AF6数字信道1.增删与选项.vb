@@ -286,13 +286,13 @@ Partial Public Class AF6数字信道1
             ' meaning none. One that points at the deleted slot is reset to &HFFFF, and its bits
             ' 0-1 or 2-3 in byte 32 are cleared.
             If NA = F1 And NA <> 0 And NA <> &HFFFF Then
-                .TTPriority1.Text = LangStr(600)
+                .TTPriority1.Text = LangNone
                 Scan(F0, 32) = (Scan(F0, 32) And &HFC)
                 IntToDD(Scan, F0, 36, &HFFFF)
             End If
             NA = DDint(Scan, F0, 38)
             If NA = F1 And NA <> 0 And NA <> &HFFFF Then
-                .TTPriority2.Text = LangStr(600)
+                .TTPriority2.Text = LangNone
                 Scan(F0, 32) = (Scan(F0, 32) And &HF3)
                 IntToDD(Scan, F0, 38, &HFFFF)
             End If

@@ -6,7 +6,7 @@ Public Class AFCA
     ''' </summary>
     Public Sub New()
         InitializeComponent()
-        CB功率级别A.Items.AddRange(New Object() {LangStr(244), LangStr(245)})
+        CB功率级别A.Items.AddRange(New Object() {功率表(0), 功率表(1)})
         CB亚音解码.Items.AddRange(Z_Tone.ToneList)
         CB亚音编码.Items.AddRange(Z_Tone.ToneList)
         LTRxtone.Items.AddRange(Z_Tone.ToneList)

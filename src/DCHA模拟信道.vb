@@ -60,9 +60,9 @@ Module DCHA模拟信道
                 ' The grid shows the power text from bits 0-1 and normalises any non-zero value to
                 ' 2 in storage.
                 CKL1 = CKL And &H3
-                tex = LangStr(244)
+                tex = 功率表(0)
                 If CKL1 <> 0 Then
-                    tex = LangStr(245)
+                    tex = 功率表(1)
                     If CKL1 <> 2 Then
                         CH(Z, 33) = (CKL And &HFC) Or 2
                     End If

@@ -41,7 +41,7 @@ Module DCHD数字信道
             End Try
             B = CH(Z, 33)
             ' 功率: byte 33 bit 1, as CB功率级别SC stores it
-            .DGV1.Item(4, L).Value = LangStr(244 + (B And 2) \ 2)
+            .DGV1.Item(4, L).Value = 功率表((B And 2) \ 2)
             If (B And &H40) > 0 Then
                 .DGV1.Item(10, L).Value = LangStr(513)
             Else

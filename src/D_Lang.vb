@@ -49,7 +49,7 @@ Module D_Lang
             .LB扫描列表.Text = LangStr(1211)
             .CK只接收.Text = LangStr(1212)
             For Each L As IList In New IList() {.CB功率级别.Items, .LTpower.Items}
-                L(0) = LangStr(244) : L(1) = LangStr(245)
+                L(0) = 功率表(0) : L(1) = 功率表(1)
             Next
         End With
     End Sub

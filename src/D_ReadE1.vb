@@ -433,7 +433,7 @@ Module D_ReadE1
         ZN = DDint(Scan, Z, P)
         Select Case ZN
             Case 0 : 优先信道Get = LangStr(361)
-            Case 65535 : 优先信道Get = LangStr(600)
+            Case 65535 : 优先信道Get = LangNone
             Case Is > 256 : 优先信道Get = ""
             Case Else
                 Try
@@ -445,7 +445,7 @@ Module D_ReadE1
         ' A value above 256, or a channel with no name, is rewritten as 0xFFFF so the record no
         ' longer points at it.
         If 优先信道Get = "" Then
-            优先信道Get = LangStr(600)
+            优先信道Get = LangNone
             IntToDD(Scan, Z, P, &HFFFF)
         End If
     End Function

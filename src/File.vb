@@ -185,21 +185,21 @@ nn:
         If Not Runcode Then Return False
         Dim start As Integer = &H10
         Try
-            ' Each section is copied from index 16 to its upper bound; for RR01, 655 - 384 gives
-            ' 271, so bytes 16 to 271 are copied.
-            FFtoWW(RR01, WW01, start, 655 - 384)
-            FFtoWW(RR02, WW02, start, 2438 - 255)
-            FFtoWW(RR03, WW03, start, 303 - 256)
-            FFtoWW(RR04, WW04, start, 10575 - 256)
-            FFtoWW(RR05, WW05, start, 1043 - 256)
-            FFtoWW(RR06, WW06, start, 3151 - 256)
-            FFtoWW(RR07, WW07, start, 1359 - 256)
-            FFtoWW(RR08, WW08, start, 18704 - 257)
-            FFtoWW(RRFF, WWFF, start, 871 - 256)
-            FFtoWW(RR32, WW32, start, 303 - 256)
-            FFtoWW(RR0A, WW0A, start, 305 - 256)
-            FFtoWW(RRKL, WWKL, start, 295 - 256)
-            FFtoWW(RRML, WWML, start, 16783 - 256)
+            ' Each section is copied from index 16 to its upper bound in RRmaxList; for RR01 that
+            ' is 271, so bytes 16 to 271 are copied.
+            FFtoWW(RR01, WW01, start, RRmaxList(1))
+            FFtoWW(RR02, WW02, start, RRmaxList(2))
+            FFtoWW(RR03, WW03, start, RRmaxList(3))
+            FFtoWW(RR04, WW04, start, RRmaxList(4))
+            FFtoWW(RR05, WW05, start, RRmaxList(5))
+            FFtoWW(RR06, WW06, start, RRmaxList(6))
+            FFtoWW(RR07, WW07, start, RRmaxList(7))
+            FFtoWW(RR08, WW08, start, RRmaxList(8))
+            FFtoWW(RRFF, WWFF, start, RRmaxList(&HFF))
+            FFtoWW(RR32, WW32, start, RRmaxList(&H20))
+            FFtoWW(RR0A, WW0A, start, RRmaxList(&HA))
+            FFtoWW(RRKL, WWKL, start, RRmaxList(&H4B))
+            FFtoWW(RRML, WWML, start, RRmaxList(&H4D))
         Catch ex As Exception
             DSTFF(TVDebug, True, "RR to WW 移转失败!", 0)
             Return False
@@ -414,19 +414,19 @@ nn:
     Public Function RRtoWW1() As Boolean
         Dim Pstart As Integer = &H10
         Try
-            FFtoWW(RR01, WW01, Pstart, 655 - 384)
-            FFtoWW(RR02, WW02, Pstart, 2438 - 255)
-            FFtoWW(RR03, WW03, Pstart, 303 - 256)
-            FFtoWW(RR04, WW04, Pstart, 10575 - 256)
-            FFtoWW(RR05, WW05, Pstart, 1043 - 256)
-            FFtoWW(RR06, WW06, Pstart, 3151 - 256)
-            FFtoWW(RR07, WW07, Pstart, 1359 - 256)
-            FFtoWW(RR08, WW08, Pstart, 18704 - 257)
-            FFtoWW(RRFF, WWFF, Pstart, 871 - 256)
-            FFtoWW(RR32, WW32, Pstart, 303 - 256)
-            FFtoWW(RR0A, WW0A, Pstart, 305 - 256)
-            FFtoWW(RRKL, WWKL, Pstart, 295 - 256)
-            FFtoWW(RRML, WWML, Pstart, 16783 - 256)
+            FFtoWW(RR01, WW01, Pstart, RRmaxList(1))
+            FFtoWW(RR02, WW02, Pstart, RRmaxList(2))
+            FFtoWW(RR03, WW03, Pstart, RRmaxList(3))
+            FFtoWW(RR04, WW04, Pstart, RRmaxList(4))
+            FFtoWW(RR05, WW05, Pstart, RRmaxList(5))
+            FFtoWW(RR06, WW06, Pstart, RRmaxList(6))
+            FFtoWW(RR07, WW07, Pstart, RRmaxList(7))
+            FFtoWW(RR08, WW08, Pstart, RRmaxList(8))
+            FFtoWW(RRFF, WWFF, Pstart, RRmaxList(&HFF))
+            FFtoWW(RR32, WW32, Pstart, RRmaxList(&H20))
+            FFtoWW(RR0A, WW0A, Pstart, RRmaxList(&HA))
+            FFtoWW(RRKL, WWKL, Pstart, RRmaxList(&H4B))
+            FFtoWW(RRML, WWML, Pstart, RRmaxList(&H4D))
         Catch ex As Exception
             DSTFF(TVDebug, True, "RR to WW 移转失败!", 0)
             RRtoWW1 = False
@@ -722,7 +722,7 @@ nn:
             E7Z(i) = -1
             E7P(i) = -1
         Next i
-        If 列表数 = 1 Then 别名(0) = LangStr(600) : 列表数 = 0
+        If 列表数 = 1 Then 别名(0) = LangNone : 列表数 = 0
         RRI1 = 0
         For RRj = 0 To 最大列数 - 1
             P = 起始位 + RRj * 每列字节数
@@ -879,7 +879,7 @@ nn:
             EMz(i) = -1
             EMP(i) = -1
         Next i
-        If 列表数 = 1 Then 别名(0) = LangStr(600) : 列表数 = 0
+        If 列表数 = 1 Then 别名(0) = LangNone : 列表数 = 0
         RRi = 0
         For j = 0 To 最大列数 - 1
             P = 起始位 + j * 每列字节数
@@ -981,19 +981,19 @@ nn:
         Try
             ' Source and target are shifted by one: with start &HF and DataToWW, R(15..270) lands
             ' in W(16..271), which is the same target range that RRtoWW1 fills.
-            DataToWW(RR01, WW01, Pstart, 655 - 385)
-            DataToWW(RR02, WW02, Pstart, 2438 - 256)
-            DataToWW(RR03, WW03, Pstart, 303 - 257)
-            DataToWW(RR04, WW04, Pstart, 10575 - 257)
-            DataToWW(RR05, WW05, Pstart, 1043 - 257)
-            DataToWW(RR06, WW06, Pstart, 3151 - 257)
-            DataToWW(RR07, WW07, Pstart, 1359 - 257)
-            DataToWW(RR08, WW08, Pstart, 18704 - 258)
-            DataToWW(RRFF, WWFF, Pstart, 871 - 257)
-            DataToWW(RR32, WW32, Pstart, 303 - 257)
-            DataToWW(RR0A, WW0A, Pstart, 305 - 257)
-            DataToWW(RRKL, WWKL, Pstart, 295 - 257)
-            DataToWW(RRML, WWML, Pstart, 16783 - 257)
+            DataToWW(RR01, WW01, Pstart, RRmaxList(1) - 1)
+            DataToWW(RR02, WW02, Pstart, RRmaxList(2) - 1)
+            DataToWW(RR03, WW03, Pstart, RRmaxList(3) - 1)
+            DataToWW(RR04, WW04, Pstart, RRmaxList(4) - 1)
+            DataToWW(RR05, WW05, Pstart, RRmaxList(5) - 1)
+            DataToWW(RR06, WW06, Pstart, RRmaxList(6) - 1)
+            DataToWW(RR07, WW07, Pstart, RRmaxList(7) - 1)
+            DataToWW(RR08, WW08, Pstart, RRmaxList(8) - 1)
+            DataToWW(RRFF, WWFF, Pstart, RRmaxList(&HFF) - 1)
+            DataToWW(RR32, WW32, Pstart, RRmaxList(&H20) - 1)
+            DataToWW(RR0A, WW0A, Pstart, RRmaxList(&HA) - 1)
+            DataToWW(RRKL, WWKL, Pstart, RRmaxList(&H4B) - 1)
+            DataToWW(RRML, WWML, Pstart, RRmaxList(&H4D) - 1)
         Catch ex As Exception
             DSTFF(TVDebug, True, "读频RR转WW数组 移转失败!", 0)
             Return False

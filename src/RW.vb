@@ -445,7 +445,7 @@ JK0:
         EindexClear(E7P, E7Z, 30)
         E7num = 0
         ' Slot 0 holds a fixed language label, not a key from the data.
-        E7Namebuf(0) = LangStr(600)
+        E7Namebuf(0) = LangNone
         For i = 0 To 29
             P = JJ + i * 68
             If wn = 1 Then Li = D(P + LNP)
