@@ -34,7 +34,7 @@ Module AF6_Setup
     Function DGV1string(mode As Integer,L As Integer,J As Integer) As string
         ' Each channel is a 72-byte record after a 16-byte header, so L = 2, J = 33 gives byte
         ' 193. P is not local, and CH_FQ_LOAD also overwrites it.
-        P=Cint(16 + L * 72 + J)
+        P=16 + L * 72 + J
         Dim J4 as integer
         DGV1string = ""
         Select Case mode
@@ -80,7 +80,7 @@ Module AF6_Setup
         Dim F1 As Double = F起始频率
         Dim F2 As Double = F终止频率
         Try
-            P = Cint(16 + L * 72 + J)
+            P = 16 + L * 72 + J
             Z = D4int(D, P)
             Y = Z
             If Z < F1 Then
@@ -116,7 +116,7 @@ Module AF6_Setup
         If Y = 1 Then
             I1 = I1 Or 2
         End If
-        CH(I, 33) = CByte(I1)
+        CH(I, 33) = I1
         With AF6数字信道1
             ' Mirroring the index into the grid, the combo and the list raises their change
             ' events. Forminit stops those events from re-entering this handler.
@@ -184,8 +184,6 @@ Module AF6_Setup
         Dim TY As Integer
 
         I = CHDI(DGV1RI)
-        X = OB.SelectedIndex
-        N = OB.SelectedItem
         Try
             X = OB.SelectedIndex
             N = OB.SelectedItem

@@ -71,10 +71,10 @@ Partial Public Class AF6数字信道1
         ' FORMINIT stays set while the combo box and grid are synced, so handlers guarded by it
         ' exit.
         Forminit = True
-        CK自动开始扫描.Enabled = VBL(CByte(ByIND))
-        CH(int1, 58) = CByte(ByIND)
+        CK自动开始扫描.Enabled = VBL(ByIND)
+        CH(int1, 58) = ByIND
         DGV1.Rows(DGV1RI).Cells(9).Value = LTScan.SelectedItem
-        CB扫描列表.SelectedIndex = CInt(ByIND)
+        CB扫描列表.SelectedIndex = ByIND
         LTScan.Visible = False
         Forminit = False
     End Sub

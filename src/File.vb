@@ -88,7 +88,6 @@ Module File
         Return Runcode
     End Function
     Public Function OpenToolStripButtonClick0(FileNameOpen As String, Disp As Boolean) As Boolean
-        Dim NSRR01 As Object
         Dim jingbao As String = ""
         Dim OK As Boolean = False
         ' Up to three attempts are made to recreate a missing file from the model defaults; models
@@ -138,12 +137,9 @@ circ:
         End Try
         If Not Runcode Then jingbao = " RR转列表数组 error" : GoTo nn
         Try
-            NSRR01 = DDtoUniNameDF(WW01, &HC0, 7, MCUversionDF)
-            MCUversion = NSRR01
-            NSRR01 = DateCheck(&HD0, 10, MCUdateDF)
-            MCUdate = NSRR01
-            NSRR01 = DateCheck(&H6A, 10, ProgDateDF)
-            ProgDate = NSRR01
+            MCUversion = DDtoUniNameDF(WW01, &HC0, 7, MCUversionDF)
+            MCUdate = DateCheck(&HD0, 10, MCUdateDF)
+            ProgDate = DateCheck(&H6A, 10, ProgDateDF)
             KeyCodeindexfind()
             ALL_LoadformOP()
         Catch ex As Exception

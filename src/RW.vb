@@ -547,7 +547,7 @@ JK0:
                 Next
                 EMz(Li) = 1
                 If JJ = 15 Then EMP(Li - 1) = Li
-                If JJ = 16 Or JJ = 16 Then EMP(EMnum) = Li
+                If JJ = 16 Then EMP(EMnum) = Li
                 EMnum = EMnum + 1
 
             Catch ex As Exception

@@ -4,9 +4,7 @@ Module SC_MCU
     ''' Same bytes 44-47 the ISP check reads, joined by dashes instead of dots.
     ''' </summary>
     Public Function MCUDatess(D() As Byte) As String
-        Dim MCUDate As String
-        MCUDate = HEXss(D(44)) & HEXss(D(45)) & "-" & HEXss(D(46)) & "-" & HEXss(D(47))
-        Return MCUDate
+        Return HEXss(D(44)) & HEXss(D(45)) & "-" & HEXss(D(46)) & "-" & HEXss(D(47))
     End Function
     Public Function MCUGet(ByVal op As Boolean, ByVal nn As Integer,
                            ByVal cl As Boolean, ByVal BN As Button, ByRef Xmode As Boolean, ByVal LBB As Label) As Boolean
