@@ -76,7 +76,7 @@ Module AF6_Setup
     Function CH_FQ_LOAD(D() As Byte, ByVal L As Integer, ByVal J As Integer) As Double
         Dim Z As Double
         Dim Y As Double
-        Dim DSTSTRING8 As String = ""
+        Dim 频率消息 As String = ""
         Dim F1 As Double = F起始频率
         Dim F2 As Double = F终止频率
         Try
@@ -85,18 +85,18 @@ Module AF6_Setup
             Y = Z
             If Z < F1 Then
                 Y = F1
-                DSTSTRING8 = "频率值 < " & F1 & " MHz"
+                频率消息 = "频率值 < " & F1 & " MHz"
             End If
             If Z > F2 Then
                 Y = F2
-                DSTSTRING8 = "频率值 > " & F2 & " MHz"
+                频率消息 = "频率值 > " & F2 & " MHz"
             End If
         Catch ex As Exception
-            DSTSTRING8 = "频率值转换失败"
+            频率消息 = "频率值转换失败"
             Y = F1
         End Try
-        If DSTSTRING8 <> "" Then
-            DSTFF(TVDebug, 1, DSTSTRING8, 0)
+        If 频率消息 <> "" Then
+            DSTFF(TVDebug, 1, 频率消息, 0)
         End If
         CH_FQ_LOAD = Y
     End Function

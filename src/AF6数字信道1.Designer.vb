@@ -86,7 +86,7 @@ Partial Class AF6数字信道1
     Friend WithEvents UPADDn As System.Windows.Forms.NumericUpDown
     Friend WithEvents BNaddn As System.Windows.Forms.Button
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents BN联系人刷新 As System.Windows.Forms.Button
     Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
     Friend WithEvents GBdebug As System.Windows.Forms.GroupBox
     Friend WithEvents CB超时禁发时间DP4 As System.Windows.Forms.ComboBox

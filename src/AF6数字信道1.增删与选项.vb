@@ -510,13 +510,13 @@ Partial Public Class AF6数字信道1
         If Forminit = True Or Me.Visible = False Then Exit Sub
         Dim n As Integer
         n = Zdgv1控件Hide()
-        Dim E0 As Boolean
+        Dim BL As Boolean
 
-        E0 = CK频率同步.Checked
+        BL = CK频率同步.Checked
         ' Sync ticked disables offset and copying. Only then is one frequency copied to the other.
-        E0 = Not E0
-        BNcopyR.Enabled = E0 : UP频率偏差.Enabled = E0 : BNcopyT.Enabled = E0
-        If E0 = False Then
+        BL = Not BL
+        BNcopyR.Enabled = BL : UP频率偏差.Enabled = BL : BNcopyT.Enabled = BL
+        If BL = False Then
             Forminit = True
             Dim f As Double
             ' FreqPP 2 copies receive onto transmit, and 3 copies transmit onto receive.

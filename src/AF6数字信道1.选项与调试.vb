@@ -3,20 +3,20 @@ Partial Public Class AF6数字信道1
     Inherits System.Windows.Forms.Form
 
     Private Sub CK直通双时隙_CheckedChanged(sender As Object, e As EventArgs) Handles CK直通双时隙.CheckedChanged
-        If FORMINIT Or Visible = False Then Exit Sub
+        If Forminit Or Visible = False Then Exit Sub
         Dim int1 = CHDI(DGV1RI)
         ' Clear only bit 3 of byte 62 and keep the other bits, then set it again only when the box
         ' is checked.
         Dim b1 As Byte = CH(int1, 62) And &HF7
         If CK直通双时隙.Checked Then
             b1 = b1 Or &H8
-            FORMINIT = False
+            Forminit = False
         End If
         CH(int1, 62) = b1
     End Sub
 
     Private Sub CB定时前导首选项_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CB定时前导首选项.SelectedIndexChanged
-        If FORMINIT Or Visible = False Then Exit Sub
+        If Forminit Or Visible = False Then Exit Sub
         Dim int1 = CHDI(DGV1RI)
         ' The preamble choice lives in the low two bits of byte 54; the index is added after those
         ' bits are cleared.
@@ -51,12 +51,12 @@ Partial Public Class AF6数字信道1
         Working = False
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub BN联系人刷新_Click(sender As Object, e As EventArgs) Handles BN联系人刷新.Click
         Call DCHD数字信道.DCHListbox1刷新()
     End Sub
 
     Private Sub CB超时禁发时间DP4_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CB超时禁发时间DP4.SelectedIndexChanged
-        If FORMINIT Or Visible = False Then Exit Sub
+        If Forminit Or Visible = False Then Exit Sub
         Dim int1 = Zdgv1控件Hide()
         Dim ByIND = CB超时禁发时间DP4.SelectedIndex
         ' The stored byte is the list index plus 3, so the first entry is saved as 3.
@@ -64,11 +64,11 @@ Partial Public Class AF6数字信道1
     End Sub
 
     Private Sub LTScan_SelectedIndexChanged(sender As Object, e As EventArgs) Handles LTScan.SelectedIndexChanged
-        If FORMINIT Or Visible = False Then Exit Sub
+        If Forminit Or Visible = False Then Exit Sub
         Dim ByIND = LTScan.SelectedIndex
         If ByIND = -1 Then Exit Sub
         Dim int1 = CHDI(DGV1RI)
-        ' FORMINIT stays set while the combo box and grid are synced, so handlers guarded by it
+        ' Forminit stays set while the combo box and grid are synced, so handlers guarded by it
         ' exit.
         Forminit = True
         CK自动开始扫描.Enabled = VBL(ByIND)

@@ -75,8 +75,8 @@ Module D_ReadE1
         E4num = 0
         EindexClear(E4P, E4z, 200)
         Dim J, I, M, N As Integer
-        Dim E0 As Integer = 0
-        Dim E1 As Integer = 0
+        Dim EE As Integer = 0
+        Dim quanhu As Integer = 0
         Try
             For N = 0 To 199
                 ' Each contact record is 40 bytes from offset 16; N=3 starts at 136. The word at
@@ -91,9 +91,9 @@ Module D_ReadE1
                     Runng = "类型异常:" & "第" & I & "列 =" & M
                     Return False
                 End If
-                If M = 2 Then E1 += 1
+                If M = 2 Then quanhu += 1
                 ' Only one type 2 contact may exist; a second one rejects the whole load.
-                If E1 > 1 Then
+                If quanhu > 1 Then
                     Runng = "全呼笔数重复:" & "第" & I & "列 "
                     Return False
                 End If
@@ -111,16 +111,16 @@ Module D_ReadE1
                 E4num += 1
             Next
         Catch ex As Exception
-            E0 += 1
+            EE += 1
         End Try
-        If E0 > 0 Then Return False
+        If EE > 0 Then Return False
         Return True
     End Function
     Public Function DataTo成员数组E1() As Boolean
         Dim J, I, K As Integer
         E1num = 0
         EindexClear(E1P, E1z, 32)
-        Dim E0 As Integer = 0 '出错计数器0=没有出错
+        Dim EE As Integer = 0 '出错计数器0=没有出错
         For N = 0 To 31
             ' Each scan list record is 90 bytes from offset 16. List N=1 starts at 106, its member
             ' count at 162 and its first member word at 164. A count of 0 or 65535 ends the table.
@@ -136,15 +136,15 @@ Module D_ReadE1
                     J = Dint(WW06, P + 58 + M * 2)
                     ' A member channel number above 256 rejects the whole load.
                     If J > 256 Then
-                        E0 += 1
+                        EE += 1
                         Return False '报错1=成员信道号出错
                     End If
                     E1M(I, M) = J
                 Next
             Catch ex As Exception
-                E0 += 1
+                EE += 1
             End Try
-            If E0 > 0 Then Return False
+            If EE > 0 Then Return False
             E1Mn(I) = K '写入成员数
             E1num += 1
             For J = 32 To 53 '32-53
@@ -153,7 +153,7 @@ Module D_ReadE1
                 Scan(I, J) = WW06(P + J)
             Next
         Next
-        If E0 > 0 Then
+        If EE > 0 Then
             Return False
         Else
             Return True
