@@ -51,7 +51,6 @@ Module AF2_Setup
             Forminit = True
             ' The lone-worker enable flag also decides whether the tone, response and warning
             ' controls can be edited.
-            BY = SC.WW05(784)
             BL = Dchecked(SC.WW05, 784, 1)
             .CK单独工作.Checked = BL
             .CK单独工作预警提示音.Enabled = BL
@@ -73,7 +72,6 @@ Module AF2_Setup
             .CB内置麦克风增益.SelectedIndex = BY
 
 
-            P1 = SC.WW02(19)
             P1 = DCheck(SC.WW02, 19, 0, 62, "")
             ' The spinner shows the stored value minus 42, so 62 shows 20, 42 shows 0 and 0 shows
             ' -42.
@@ -93,7 +91,6 @@ Module AF2_Setup
             .CB静噪电平级别.SelectedIndex = BY
 
 
-            BY = SC.WW02(95)
             .CB语音播报.SelectedIndex = DCheck(SC.WW02, 95, 0, 2, 0)
 
 

@@ -35,7 +35,6 @@ Module AF4_Setup
                 .CB通话允许提示音.SelectedIndex = j
             End If
             Try
-                j = WW0A(22)
                 j = DCheck(WW0A, 22, 1, 10, 5)
                 ' The level is 1–10 and the list is zero-based. A failed read falls back to level
                 ' 5.

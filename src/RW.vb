@@ -53,7 +53,6 @@ Module RW
             If Mn > 0 Then
                 Try
                     For k = 0 To Mn - 1
-                        Chii = 0
                         Chii = Dint(RR07, P + 36 + k * 2)
                         ' Member values must be 1 to 256.
                         If Chii = 0 Or Chii > 256 Then
@@ -114,7 +113,6 @@ J0:
             E0z(Li) = 1
             Try
                 For k = 0 To Mn - 1
-                    Chii = 0
                     Chii = Dint(D, P + 36 + k * 2)
                     If Chii = 0 Or Chii > 256 Then
                         listn = listn + 1
